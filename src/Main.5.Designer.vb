@@ -1,0 +1,51 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TimerMassChangeWait As System.Windows.Forms.Timer
+    Friend WithEvents MouseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MouseClickToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LeftClickToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LeftClickDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LeftClickUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RightClickToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RightClickDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RightClickUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MiddleClickToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MiddleClickDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MiddleClickUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KeyboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CoordinatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XYToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveUpCTRLUPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveDownctrlDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutCTRLXToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyCTRLCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteCTRLVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PBMacroErr As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelTopRight As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents AddConditionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerNetworkPacketsDisplay As System.Windows.Forms.Timer
+    Friend WithEvents NetworkPacketsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddConditionToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerConditionalDisplay As System.Windows.Forms.Timer
+    Friend WithEvents TimerListner As System.Windows.Forms.Timer
+    Friend WithEvents ConditionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddConditionToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PanelErrorReporting As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblConditionProgress As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolTipPopCondition As System.Windows.Forms.ToolTip
+    Friend WithEvents VariablesToolStripMenuItem As ToolStripMenuItem
+End Class

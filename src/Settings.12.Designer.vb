@@ -1,0 +1,50 @@
+Partial Class Settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FLPVariables_Bottom As FlowLayoutPanel
+    Friend WithEvents GBVariables_Constants_Bottom As GroupBox
+    Friend WithEvents TBScreenRecord As TabPage
+    Friend WithEvents GBScreenRecMainWindow As GroupBox
+    Friend WithEvents PBSRMain As PictureBox
+    Friend WithEvents GBScreenRecMainBottom As GroupBox
+    Friend WithEvents GBScreenRecLeftMain As GroupBox
+    Friend WithEvents FLPSRLeft As FlowLayoutPanel
+    Friend WithEvents btnScreenGrab As Button
+    Friend WithEvents btnStart As Button
+    Friend WithEvents btnStop As Button
+    Friend WithEvents chkSRContinuous As CheckBox
+    Friend WithEvents TimerSRDisplayContinious As Timer
+    Friend WithEvents lblSRFramesSec As Label
+    Friend WithEvents txtSRFramesSec As TextBox
+    Friend WithEvents btnSRPlay As Button
+    Friend WithEvents chkDisableEventLogging As CheckBox
+    Friend WithEvents TBEventLog As TabPage
+    Friend WithEvents GBEventLog As GroupBox
+    Friend WithEvents picToggleOnOff As PictureBox
+    Friend WithEvents TLPEventLog As TableLayoutPanel
+    Friend WithEvents rtxtOptionsEventLog As RichTextBox
+    Friend WithEvents GBEventLogLimits As GroupBox
+    Friend WithEvents PBEventLog_All As PictureBox
+    Friend WithEvents PBEventLog_Macros As PictureBox
+    Friend WithEvents PBEventLog_error As PictureBox
+    Friend WithEvents PBEventLog_War As PictureBox
+    Friend WithEvents PBEventLog_Info As PictureBox
+    Friend WithEvents PBEventLog_Record As PictureBox
+    Friend WithEvents txtEventsRecording As TextBox
+    Friend WithEvents txtEventsMacro As TextBox
+    Friend WithEvents txtEventsErr As TextBox
+    Friend WithEvents txtEventsWar As TextBox
+    Friend WithEvents txtEventsInfo As TextBox
+    Friend WithEvents txtEventsAll As TextBox
+    Friend WithEvents GBEventsEventLogLimit As GroupBox
+    Friend WithEvents txtEvent_LogEntryLimit As TextBox
+    Friend WithEvents cmbHkMasterKill As ComboBox
+    Friend WithEvents lblMasterKill_Keys As Label
+    Friend WithEvents chkHotMasterKill As CheckBox
+    Friend WithEvents picMasterKill As PictureBox
+    Friend WithEvents PanelEventLog As Panel
+    Friend WithEvents CMSQueue As ContextMenuStrip
+    Friend WithEvents InportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveSettingsToolStripMenuItem As ToolStripMenuItem
+End Class

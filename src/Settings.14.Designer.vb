@@ -1,0 +1,52 @@
+Partial Class Settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MERefresh As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents MEFont As ToolStripButton
+    Friend WithEvents MEFind As ToolStripButton
+    Friend WithEvents MEReplace As ToolStripButton
+    Friend WithEvents MEUndo As ToolStripButton
+    Friend WithEvents MERedo As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents MEHelp As ToolStripButton
+    Friend WithEvents PBOptionsMacro As ToolStripProgressBar
+    Friend WithEvents MERelist As ToolStripButton
+    Friend WithEvents RelistToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents chkEnableKeyDownCapture As CheckBox
+    Friend WithEvents ColumnName As DataGridViewTextBoxColumn
+    Friend WithEvents ColumnOn As DataGridViewCheckBoxColumn
+    Friend WithEvents FileLoc As DataGridViewTextBoxColumn
+    Friend WithEvents paramsM As DataGridViewCheckBoxColumn
+    Friend WithEvents columeend As DataGridViewCheckBoxColumn
+    Friend WithEvents COLUMLOOp As DataGridViewCheckBoxColumn
+    Friend WithEvents Columnloopcound As DataGridViewTextBoxColumn
+    Friend WithEvents ColumnDelay As DataGridViewCheckBoxColumn
+    Friend WithEvents ColumnDelayCount As DataGridViewTextBoxColumn
+    Friend WithEvents ColumnHKModifier As DataGridViewComboBoxColumn
+    Friend WithEvents ColumnHotkey As DataGridViewTextBoxColumn
+    Friend WithEvents GBEventsEventLogOutputToFile As GroupBox
+    Friend WithEvents chkEventLogWriteOut As CheckBox
+    Friend WithEvents chkEventLogWriteOutOverwrite As CheckBox
+    Friend WithEvents picEventLogOpenLogFile As PictureBox
+    Friend WithEvents lblEventLogOpenLogFile As Label
+    Friend WithEvents lblBoolean As Label
+    Friend WithEvents txtDecimal4 As TextBox
+    Friend WithEvents txtDecimal3 As TextBox
+    Friend WithEvents txtDecimal2 As TextBox
+    Friend WithEvents txtDecimal1 As TextBox
+    Friend WithEvents txtDecimal As TextBox
+    Friend WithEvents lblDecimal4 As Label
+    Friend WithEvents lblDecimal3 As Label
+    Friend WithEvents lblDecimal2 As Label
+    Friend WithEvents lblDecimal1 As Label
+    Friend WithEvents lblDecimal As Label
+    Friend WithEvents chkShowVersion As CheckBox
+    Friend WithEvents lblEnv As Label
+    Friend WithEvents lblLastLog As Label
+    Friend WithEvents MEBackground As ToolStripButton
+    Friend WithEvents TBRemote As TabPage
+    Friend WithEvents TableLayoutPanel9 As TableLayoutPanel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents GroupBox6 As GroupBox
+End Class

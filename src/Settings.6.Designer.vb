@@ -1,0 +1,55 @@
+Partial Class Settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TimerActiveSystemSettings As Timer
+    Friend WithEvents FBDStartupPath As FolderBrowserDialog
+    Friend WithEvents BWUpdateCheck As System.ComponentModel.BackgroundWorker
+    Friend WithEvents TimerUpdateCheck As Timer
+    Friend WithEvents TimerCheckforUpdate As Timer
+    Friend WithEvents ToolTipOptions As ToolTip
+    Friend WithEvents OpenFileDialogMacro As OpenFileDialog
+    Friend WithEvents BWMacro As System.ComponentModel.BackgroundWorker
+    Friend WithEvents FDOptionsMacro As FontDialog
+    Friend WithEvents CMSOptionsMacroRClick As ContextMenuStrip
+    Friend WithEvents CopyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImageListTabs As ImageList
+    Friend WithEvents TimerAutoRefreshMacro As Timer
+    Friend WithEvents RefreshToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LoadMacroToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ClearToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFileDialogSounds As OpenFileDialog
+    Friend WithEvents SFDRecordtoFile As SaveFileDialog
+    Friend WithEvents TBUninstall As TabPage
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents rtxtOptionsUninstallinfo As RichTextBox
+    Friend WithEvents GBUninstallOptions As GroupBox
+    Friend WithEvents FlowLayoutPanel5 As FlowLayoutPanel
+    Friend WithEvents chkDeleteRegOnExit As CheckBox
+    Friend WithEvents chkNeverWritetoRegistry As CheckBox
+    Friend WithEvents chkNeverWritetoINI As CheckBox
+    Friend WithEvents chkDeleteINIonExit As CheckBox
+    Friend WithEvents BGUninstall As GroupBox
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents chkUnReg As CheckBox
+    Friend WithEvents chkUnFilesFolders As CheckBox
+    Friend WithEvents Panel29 As Panel
+    Friend WithEvents btnUn As Button
+    Friend WithEvents PanelUninstall As Panel
+    Friend WithEvents TBSounds As TabPage
+    Friend WithEvents TableLayoutPanel8 As TableLayoutPanel
+    Friend WithEvents rtxtOptionsSounds As RichTextBox
+    Friend WithEvents PanelLeft As Panel
+    Friend WithEvents GBSoundFiles As GroupBox
+    Friend WithEvents lblEveryErrorCustom As Label
+    Friend WithEvents lblOnErrorCustom As Label
+    Friend WithEvents lblPlaybackCustom As Label
+    Friend WithEvents picError As PictureBox
+    Friend WithEvents picFail As PictureBox
+    Friend WithEvents picSuccess As PictureBox
+    Friend WithEvents cmbError As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cmbFail As ComboBox
+End Class
