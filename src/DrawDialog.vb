@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Threading
 
 Public Class DrawDialog
+    Delegate Sub settextcallback(ByVal [text] As String)
 
     Private Sub DrawDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = ConvertBitmapToIcon(My.Resources.draw)
@@ -44,7 +45,7 @@ Public Class DrawDialog
         ' The string is built and its variables converted on the UI thread before the thread
         ' starts. The drawing then runs on its own STA thread, so the dialog is not blocked for
         ' the display time.
-        Dim th As Thread = New Thread(Function() Main.Condition_RUN_Draw(DoString)) : th.SetApartmentState(ApartmentState.STA) : th.Start()
+        Dim th As Thread = New Thread(Sub() Main.Condition_RUN_Draw(DoString)) : th.SetApartmentState(ApartmentState.STA) : th.Start()
     End Sub
     Private Sub ClearToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearToolStripMenuItem.Click
         doCls()
@@ -85,7 +86,7 @@ Public Class DrawDialog
     End Sub
     Private Sub ToolStripButtonTest_Click(sender As Object, e As EventArgs) Handles ToolStripButtonTest.Click
         Dim DoString As String = Main.Condition_ConvertVariables(rtxtOutput.Text, "")
-        Dim th As Thread = New Thread(Function() Main.Condition_RUN_Draw(DoString)) : th.SetApartmentState(ApartmentState.STA) : th.Start()
+        Dim th As Thread = New Thread(Sub() Main.Condition_RUN_Draw(DoString)) : th.SetApartmentState(ApartmentState.STA) : th.Start()
     End Sub
     Private Sub ToolStripButtoncls_Click(sender As Object, e As EventArgs) Handles ToolStripButtoncls.Click
         doCls()
@@ -321,7 +322,7 @@ Public Class DrawDialog
                     ' The count is only reset when a preview is launched, so one preview starts
                     ' every 11 ticks. At the 150 ms interval that is about 1.65 s.
                     If intLocationCount > 10 Then
-                        Dim t100 As Thread = New Thread(Function() Main.Condition_RUN_Draw(draw100)) : t100.SetApartmentState(ApartmentState.STA) : t100.Start()
+                        Dim t100 As Thread = New Thread(Sub() Main.Condition_RUN_Draw(draw100)) : t100.SetApartmentState(ApartmentState.STA) : t100.Start()
                         intLocationCount = 0
                     End If
                     intLocationCount += 1
@@ -335,12 +336,12 @@ Public Class DrawDialog
                     ' Set when the user confirms a point in getLocation, so the new segment is
                     ' drawn on the next tick instead of waiting for the count.
                     If boolLocationLinesAdd = True Then
-                        Dim t101 As Thread = New Thread(Function() Main.Condition_RUN_Draw(draw101)) : t101.SetApartmentState(ApartmentState.STA) : t101.Start()
+                        Dim t101 As Thread = New Thread(Sub() Main.Condition_RUN_Draw(draw101)) : t101.SetApartmentState(ApartmentState.STA) : t101.Start()
                         intLocationCount = 0
                         boolLocationLinesAdd = False
                     End If
                     If intLocationCount > 10 Then
-                        Dim t101 As Thread = New Thread(Function() Main.Condition_RUN_Draw(draw101)) : t101.SetApartmentState(ApartmentState.STA) : t101.Start()
+                        Dim t101 As Thread = New Thread(Sub() Main.Condition_RUN_Draw(draw101)) : t101.SetApartmentState(ApartmentState.STA) : t101.Start()
                         intLocationCount = 0
                     End If
                     intLocationCount += 1

@@ -1,8 +1,6 @@
 Partial Public Class EditAddConditional
     Inherits System.Windows.Forms.Form
 
-    Public Property strEditAddConditional_pass As String
-    Public Property strEmailFileOption As String
 
     Private Sub EditAddConditional_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

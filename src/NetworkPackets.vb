@@ -4,6 +4,7 @@ Imports System.Threading
 ''' this class, which this form sets and clears.
 ''' </summary>
 Public Class NetworkPackets
+    Delegate Sub settextcallback(ByVal [text] As String)
     ''' <summary>
     ''' True only while fileStreamtoFileLoc is open. The writer is closed only on paths where this
     ''' is True.
