@@ -256,7 +256,7 @@ Partial Public Class EditAddConditional
     Private Sub IFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IFToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#IF")
     End Sub
-    Private Sub ELSEToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ELSEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ELSEToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#else")
     End Sub
     Private Sub ANDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ANDToolStripMenuItem.Click
@@ -314,7 +314,7 @@ Partial Public Class EditAddConditional
         Process.Start("https://www.macrodocs.example/conditions.html#mousepositionnear")
     End Sub
 
-    Private Sub ClipboardToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClipboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClipboardToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#clipboard")
     End Sub
     Private Sub ToolStripMenuDetectImage_Click(sender As Object, e As EventArgs) Handles ToolStripMenuDetectImage.Click
@@ -323,7 +323,7 @@ Partial Public Class EditAddConditional
     Private Sub ToolStripMenuItem2OCR_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2OCR.Click
         Process.Start("https://www.macrodocs.example/conditions.html#ocr")
     End Sub
-    Private Sub PixelColorToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PixelColorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PixelColorToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#pixelcolor")
     End Sub
 
@@ -349,10 +349,10 @@ Partial Public Class EditAddConditional
         Process.Start("https://www.macrodocs.example/conditions.html#tcpportopen")
     End Sub
 
-    Private Sub StringVariableToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StringVariableToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StringVariableToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#string_variable")
     End Sub
-    Private Sub IntegerVariableToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IntegerVariableToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IntegerVariableToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#integer_variable")
     End Sub
     Private Sub DecimalVariableToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DecimalVariableToolStripMenuItem.Click
@@ -436,10 +436,10 @@ Partial Public Class EditAddConditional
     Private Sub PauseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PauseToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#pause")
     End Sub
-    Private Sub ClearToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClearToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#clear")
     End Sub
-    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#exit")
     End Sub
     Private Sub ExitForStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitForStripMenuItem.Click
@@ -484,23 +484,23 @@ Partial Public Class EditAddConditional
     Private Sub KeypressMenuItem_Click(sender As Object, e As EventArgs) Handles KeypressMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#keypress")
     End Sub
-    Private Sub GotoMacroLineToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GotoMacroLineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GotoMacroLineToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#gotomacroline")
     End Sub
 
-    Private Sub LoadMacroToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LoadMacroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadMacroToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#loadmacro")
     End Sub
 
-    Private Sub AddMacroFromFileToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AddMacroFromFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddMacroFromFileToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#addmacrofromfile")
     End Sub
 
-    Private Sub WaitSecondsMinutesHoursToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub WaitSecondsMinutesHoursToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WaitSecondsMinutesHoursToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#wait")
     End Sub
 
-    Private Sub LogOffRestartShutdownComputerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LogOffRestartShutdownComputerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogOffRestartShutdownComputerToolStripMenuItem.Click
         Process.Start("https://www.macrodocs.example/conditions.html#logoff")
     End Sub
     Private Sub addmacrofromurluItem2_Click(sender As Object, e As EventArgs) Handles addmacrofromurluItem2.Click

@@ -65,10 +65,10 @@ Partial Public Class EditAddConditional
     Friend WithEvents ToolStripMenuItem2OCR As ToolStripMenuItem
 
     ''' <summary>
-    ''' As an auto-implemented Private property this holds Nothing until assigned, the same as the
+    ''' As an auto-implemented property this holds Nothing until assigned, the same as the
     ''' plain String fields below.
     ''' </summary>
-    Private Property strEditAddConditional_pass As String 'USED TO CONFIRM WHETHER SHIFT-END KEYS ARE DEPRESSED
+    Public Property strEditAddConditional_pass As String 'USED TO CONFIRM WHETHER SHIFT-END KEYS ARE DEPRESSED
     Private strLoadedPath As String
     Private strLoadedName As String
     Private boolConditional_MousePos As Boolean 'USED TO CONFIRM THAT THE MOUSE SHOULD BE MONITORED FOR A CERTAIN POSITION

@@ -2918,6 +2918,8 @@ Partial Public Class Main
                             Or strObject = "PIXEL VARIABLE" Or strObject = "STRING VARIABLE" Or strObject = "INTEGER VARIABLE" Or strObject = "DECIMAL VARIABLE" Or strObject = "FILE SIZE" _
                             Or strOperation = "STRING FOUND" Or strObject = "CLIPBOARD" Then
                             Condition_ACTION_Run(strResult2, "", False)
+                        ElseIf strObject = "OCR" And strActionCheck = strResult2 Then
+                            Condition_ACTION_Run(strResult2, "", False)
                         Else
                             Condition_ACTION_Run(strResult, strResult2, False)
                         End If

@@ -81,6 +81,7 @@ Partial Public Class Main
             If strValue.Contains("::") = False Then
                 'Example: strValueCMD =  [FILE:%ocrpicture001%]
                 strFullPathToImage = strValue
+                blnFromImage = True
             Else
                 'Each item
                 For Each itm In cmdArray

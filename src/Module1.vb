@@ -284,9 +284,9 @@ Partial Module Module1
     Public strConditionalDialogResult As String
     Public boolKeyDownIsHeld As Boolean 'Boolean so Playback knows which keys need to be put up if play has been stopped
     Public intMainX As Integer = 999999 'sets original form position to bottomright so its not seen then when the panels are shown it moves to top left
-    Private intMainY As Integer
-    Private intMainW As Integer
-    Private intMainH As Integer
+    Public intMainY As Integer
+    Public intMainW As Integer
+    Public intMainH As Integer
     Public strDrawString As String
     ''' <summary>
     ''' New String(4) gives 5 elements, indexes 0 to 4.
@@ -441,8 +441,8 @@ Partial Module Module1
     Public boolTerminalError As Boolean
     Public strTerminalError As String
     ' Key press events
-    Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Long, ByVal hWndInsertAfter As Long, ByVal x As Long, ByVal y As Long, _
-    ByVal cx As Long, ByVal cy As Long, ByVal wFlags As Long) As Long
+    Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As Integer, ByVal y As Integer, _
+    ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
     ''' <summary>
     ''' The high bit of the returned Short is set, making the value negative, when the key is down

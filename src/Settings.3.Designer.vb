@@ -464,11 +464,11 @@ Partial Class Settings
         'DataGridViewMacroQueue
         '
         Me.DataGridViewMacroQueue.AllowDrop = True
-        Me.DataGridViewMacroQueue.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewMacroQueue.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DataGridViewMacroQueue.BackgroundColor = System.Drawing.Color.White
         Me.DataGridViewMacroQueue.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.DataGridViewMacroQueue.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewCheckBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewCheckBoxColumn2, Me.DataGridViewCheckBoxColumn4, Me.DataGridViewTextBoxColumn3, Me.DataGridViewCheckBoxColumn5, Me.DataGridViewTextBoxColumn4})
+        Me.DataGridViewMacroQueue.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewMacroQueue.ContextMenuStrip = Me.CMSQueue
         Me.DataGridViewMacroQueue.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewMacroQueue.Location = New System.Drawing.Point(0, 0)
@@ -669,11 +669,11 @@ Partial Class Settings
         'DataGridViewQuickLaunch
         '
         Me.DataGridViewQuickLaunch.AllowDrop = True
-        Me.DataGridViewQuickLaunch.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewQuickLaunch.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DataGridViewQuickLaunch.BackgroundColor = System.Drawing.Color.White
         Me.DataGridViewQuickLaunch.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.DataGridViewQuickLaunch.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnName, Me.ColumnOn, Me.FileLoc, Me.paramsM, Me.columeend, Me.COLUMLOOp, Me.Columnloopcound, Me.ColumnDelay, Me.ColumnDelayCount, Me.ColumnHKModifier, Me.ColumnHotkey})
+        Me.DataGridViewQuickLaunch.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewQuickLaunch.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewQuickLaunch.Location = New System.Drawing.Point(3, 3)
         Me.DataGridViewQuickLaunch.Name = "DataGridViewQuickLaunch"

@@ -112,10 +112,10 @@ Partial Public Class Settings
             End If
 
             If boolFileAss = True Then
-                ' Major version 6 and above covers Vista and later. On those systems HKCR writes
-                ' need an elevated process, so the association is handed to a new copy of the
-                ' program.
-                If Environment.OSVersion.Version.Major >= 6 Then
+                ' On Windows, major version 6 and above covers Vista and later. On those systems
+                ' HKCR writes need an elevated process, so the association is handed to a new copy
+                ' of the program. Other platforms report their kernel version here and have no UAC.
+                If Environment.OSVersion.Platform = PlatformID.Win32NT And Environment.OSVersion.Version.Major >= 6 Then
                     MsgBox("File association add's registry entries to the HKCR tree.  This requires admin level permissions." + vbNewLine + vbNewLine + "Click 'OK' now to allow Mini Mouse Macro to write to the registry as admin.",
                            MsgBoxStyle.Information, "File Association - Admin Needed")
 
@@ -135,7 +135,7 @@ Partial Public Class Settings
                     Process.Start()
 
                 Else
-                    ' Before version 6 there is no UAC, so the registry is written directly from
+                    ' Before version 6, or off Windows, there is no UAC, so the registry is written directly from
                     ' this process.
                     If FileAssociation() = True Then
                         boolmmmfileassociation = True

@@ -44,6 +44,7 @@ Partial Public Class EditAddConditional
             cmb_4.Items.Add("DEFINE STRING VARIABLE")
 
             cmb_4.Items.Add("DOWNLOAD FROM URI")
+            cmb_4.Items.Add("DRAW")
 
             cmb_4.Items.Add("ENCRYPT FILE (AES)")
             cmb_4.Items.Add("ENCRYPT FOLDER (AES)")
@@ -71,6 +72,9 @@ Partial Public Class EditAddConditional
             cmb_4.Items.Add("LOG OFF COMPUTER")
 
             cmb_4.Items.Add("MESSAGE PROMPT")
+            cmb_4.Items.Add("MOUSE CLICK")
+            cmb_4.Items.Add("MOUSE MOVEMENT")
+            cmb_4.Items.Add("MOUSE TO IMAGE")
             cmb_4.Items.Add("MYSQL")
 
             cmb_4.Items.Add("NEXT FOR")
@@ -81,6 +85,8 @@ Partial Public Class EditAddConditional
             cmb_4.Items.Add("PASTE FROM CLIPBOARD")
             cmb_4.Items.Add("PAUSE")
             cmb_4.Items.Add("PIXEL CAPTURE")
+            cmb_4.Items.Add("PIXEL RANGE SAVE")
+            cmb_4.Items.Add("PLAY SYSTEM SOUND")
             cmb_4.Items.Add("REMOTE")
             cmb_4.Items.Add("RESTART COMPUTER")
             cmb_4.Items.Add("RUN MACRO INLINE")
@@ -95,6 +101,7 @@ Partial Public Class EditAddConditional
             cmb_4.Items.Add("SET TITLE")
             cmb_4.Items.Add("SHUTDOWN COMPUTER")
             cmb_4.Items.Add("STOP")
+            cmb_4.Items.Add("TEXT TO SPEECH")
 
             cmb_4.Items.Add("THEN")
             cmb_4.Items.Add("THEN - ELSE")
@@ -182,7 +189,7 @@ Partial Public Class EditAddConditional
             If str2Etext = "FILE SIZE" Or str2Etext = "FOLDER SIZE" Or str2Etext = "FOLDER FILE COUNT" Or
                 str3Etext = "FILE CONTAINS STRING" Or str3Etext = "FILES CONTAINS STRING" Or str3Etext = "FILES CONTAINS STRING -R" Or
                 str2Etext = "FILE HASH" Or str2Etext = "NETWORK PACKET DETECTED" Or str2Etext = "RECEIVE UDP PACKET STRING" Or
-                str2Etext = "BOOLEAN VARIABLE" Or str2Etext = "STRING VARIABLE" Or str2Etext = "DECIMAL VARIABLE" Or str2Etext = "INTEGER VARIABLE" Or
+                str2Etext = "STRING VARIABLE" Or str2Etext = "DECIMAL VARIABLE" Or str2Etext = "INTEGER VARIABLE" Or
                 str2Etext = "TCP PORT NUMBER" Or str2Etext = "CLIPBOARD" Or str2Etext = "PIXEL VARIABLE" Or str2Etext = "OCR" Then
                 If txtcmb4Value.Visible Or cmb4_Processes.Visible Or lbl4Object.Visible Then
                     ' The ELSE part starts with the delimiter so it can be appended straight after
@@ -213,7 +220,7 @@ Partial Public Class EditAddConditional
             If str2text = "FILE SIZE" Or str2text = "FOLDER SIZE" Or str2text = "FOLDER FILE COUNT" Or
                 str3text = "FILE CONTAINS STRING" Or str3text = "FILES CONTAINS STRING" Or str3text = "FILES CONTAINS STRING -R" Or
                 str2text = "FILE HASH" Or str2text = "NETWORK PACKET DETECTED" Or str2text = "RECEIVE UDP PACKET STRING" Or
-                str2text = "BOOLEAN VARIABLE" Or str2text = "STRING VARIABLE" Or str2text = "INTEGER VARIABLE" Or str2text = "DECIMAL VARIABLE" Or
+                str2text = "STRING VARIABLE" Or str2text = "INTEGER VARIABLE" Or str2text = "DECIMAL VARIABLE" Or
                 str2text = "TCP PORT NUMBER" Or str2text = "CLIPBOARD" Or str2text = "PIXEL VARIABLE" Then
                 ' The action value is appended only while one of the action value controls is
                 ' shown. A value hidden by a later action choice is therefore dropped from the
@@ -284,7 +291,7 @@ Partial Public Class EditAddConditional
             End If
         End If
     End Sub
-    Private Sub chkIfElse_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub chkIfElse_Click(sender As System.Object, e As System.EventArgs) Handles chkIfElse.Click
         ' Copies the current radio choice into the ELSE condition. CheckedChanged does not fire
         ' again for a radio that is already checked.
         If chkIfElse.CheckState = CheckState.Checked Then

@@ -1,6 +1,6 @@
 Public Class stats
     Public Function TotalTime(elapsedtime As TimeSpan) As TimeSpan
         statRunTimeTotal += elapsedtime
-        TotalTime = TotalTime
+        TotalTime = statRunTimeTotal
     End Function
 End Class
