@@ -127,6 +127,7 @@ Partial Public Class Main
             intPass += 1
             intIfThen_Count = -1
             ifBlocks = New String() {}
+            Condition_FOR_Reset()
             Dim i As Integer = 0
             While i < strLines.Length
                 If boolStop Then Exit While
@@ -609,7 +610,9 @@ Partial Public Class Main
                     If PollKeys(lstDown, strMod, strKey) Then
                         If strMod <> "" Then strCapturedKeyLine = strMod & " | " & strKey Else strCapturedKeyLine = strKey
                         strPassValue = strMod & strKey
-                        If boolFromEditAddConditional And Not boolForCondition Then str2value = strPassValue
+                        If boolFromEditAddConditional And Not boolForCondition Then
+                            If boolElse Then str2Evalue = strPassValue Else str2value = strPassValue
+                        End If
                         EventArrayAdd("1|evt|Key captured: " & strPassValue & "|evt|2", "info")
                         Exit Do
                     End If

@@ -100,7 +100,7 @@ Partial Public Class Main
                             blnFromFolderRecursive = True
                             strFullPathToFolder = itm.Trim.Remove(0, 22)
                         ElseIf itm.ToLower.Trim.StartsWith("from variable ") Then
-                            strFullPathToVariable = itm.Trim.Remove(0, 15)
+                            strFullPathToVariable = itm.Trim.Remove(0, 14)
                             blnFromVariable = True
                         End If
                     ElseIf itm.ToLower.StartsWith("to ") Then

@@ -14,6 +14,9 @@ Partial Module Module1
     ''' </summary>
     Function WriteSettings_registrySetValue()
         Try
+            ' The labels hold the hotkeys only while the Settings window is open (or closing); a
+            ' Settings instance made after it was closed has the designer's key names instead.
+            If Settings.Created Then
             ' The hotkey globals are refreshed from the Settings labels first because the key
             ' codes written further down are derived from them. These globals change even if a
             ' later write fails.
@@ -40,6 +43,7 @@ Partial Module Module1
             keyHotKey_MasterKill = ConvertKeyStringToInt(strHotkey_MasterKill)
             keyHotKey_PlaybackUp = ConvertKeyStringToInt(strHotkey_PlaybackUp)
             keyHotKey_PlaybackDown = ConvertKeyStringToInt(strHotkey_PlaybackDown)
+            End If
 
             ' Registry.SetValue creates the key path if it does not exist yet. Integer values are
             ' stored as DWORD. Booleans and other non-string types are stored as text from

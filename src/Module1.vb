@@ -472,6 +472,10 @@ Partial Module Module1
         If boolIsFreeVersion Then
             If GetSettings_registryGetValue() = False Then
                 If WriteDefaults_RegistrySetValue() = False Then
+                Else
+                    ' The defaults just written are read back, so the globals (fntFont, the
+                    ' hotkeys) hold what the next save writes.
+                    GetSettings_registryGetValue()
                 End If
             End If
         Else
@@ -486,6 +490,8 @@ Partial Module Module1
                             ' An INI is only created when reading the registry and writing its
                             ' defaults both return False.
                             Save_INI()
+                        Else
+                            GetSettings_registryGetValue()
                         End If
                     End If
                 End If
@@ -493,6 +499,8 @@ Partial Module Module1
                 If GetSettings_registryGetValue() = False Then
                     If WriteDefaults_RegistrySetValue() = False Then
                         Save_INI()
+                    Else
+                        GetSettings_registryGetValue()
                     End If
                 End If
             End If

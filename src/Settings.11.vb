@@ -15,7 +15,7 @@ Partial Public Class Settings
     ''' </summary>
     Private Sub chkUnFilesFolders_MouseEnter(sender As Object, e As EventArgs) Handles chkUnFilesFolders.MouseEnter
         Dim strHasINI As String
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_settings.ini") Then
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_Settings.ini") Then
             strHasINI = "The file MMM_settings.ini does exist."
         Else
             strHasINI = "The file MMM_settings.ini does not exist."
@@ -58,7 +58,7 @@ Partial Public Class Settings
     Private Sub chkNeverWritetoINI_MouseEnter(sender As Object, e As EventArgs) Handles chkNeverWritetoINI.MouseEnter
         ' The existence check is repeated on each hover so the last sentence matches the
         ' directory's current contents.
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_settings.ini") Then
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_Settings.ini") Then
             SetText_rtxtOptionsUninstallInfo("Never write to INI: " & vbCrLf & "With this option selected no values will be written to the MMM_settings.ini if the file exists." & vbCrLf & vbCrLf &
             "With this option selected and with the option 'Never write to Registry' also selected there will be no settings saved by Mini Mouse Macro." & vbCrLf & vbCrLf &
             "MMM_settings.ini does exist in the directory.")

@@ -508,9 +508,9 @@ Partial Public Class Settings
                 regRunAtStartup = CStr(False)
             End Try
 
-            ' Windows file names are case-insensitive, so this finds the same MMM_Settings.ini
-            ' that Save writes. It looks in the application directory.
-            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_settings.ini") Then
+            ' This is the same MMM_Settings.ini that Save writes, spelled alike for file systems
+            ' that tell case apart. It looks in the application directory.
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\MMM_Settings.ini") Then
                 strIniFile = "INI File: The file MMM_settings.ini does exist in the current directory"
             Else
                 strIniFile = "INI File: There is no MMM_settings.ini in the current directory"

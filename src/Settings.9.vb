@@ -424,7 +424,7 @@ Partial Public Class Settings
             ' recording, 400 clear, 500 pause, 600 play, 700 stop playback, 2 master kill, 3
             ' playback faster and 4 playback slower. Reusing an id would remove a different
             ' hotkey.
-            UnregisterHotKey(Main.Handle, 100)
+            RegisterHotKeys(100, 0, keyHotKey_Mouse, False)
         End If
     End Sub
 
@@ -435,7 +435,7 @@ Partial Public Class Settings
         ElseIf chkHotRecordMacro.CheckState = CheckState.Unchecked Then
             boolHotkey_RecordMacro_Enabled = False
             ' Id 200 belongs to Record Macro.
-            UnregisterHotKey(Main.Handle, 200)
+            RegisterHotKeys(200, 0, keyHotKey_Record, False)
         End If
     End Sub
 
@@ -445,7 +445,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotkey_StopMacro_Enabled = False
-            UnregisterHotKey(Main.Handle, 300)
+            RegisterHotKeys(300, 0, keyHotKey_stop, False)
         End If
     End Sub
 
@@ -456,7 +456,7 @@ Partial Public Class Settings
         ElseIf chkHotClearMacro.CheckState = CheckState.Unchecked Then
             boolHotkey_ClearMacro_Enabled = False
             ' Id 400 belongs to Clear Macro.
-            UnregisterHotKey(Main.Handle, 400)
+            RegisterHotKeys(400, 0, keyHotKey_clear, False)
         End If
     End Sub
 
@@ -467,7 +467,7 @@ Partial Public Class Settings
         ElseIf chkHotPauseMacro.CheckState = CheckState.Unchecked Then
             boolHotkey_PauseMacro_Enabled = False
             ' Id 500 belongs to Pause Macro.
-            UnregisterHotKey(Main.Handle, 500)
+            RegisterHotKeys(500, 0, keyHotKey_pause, False)
         End If
     End Sub
 
@@ -477,7 +477,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotkey_PlayMacro_Enabled = False
-            UnregisterHotKey(Main.Handle, 600)
+            RegisterHotKeys(600, 0, keyHotKey_Play, False)
         End If
     End Sub
 
@@ -487,7 +487,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotkey_StopPlayback_Enabled = False
-            UnregisterHotKey(Main.Handle, 700)
+            RegisterHotKeys(700, 0, keyHotKey_StopPlay, False)
         End If
     End Sub
 
@@ -497,7 +497,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotKey_PlaybackUp_Enabled = False
-            UnregisterHotKey(Main.Handle, 3)
+            RegisterHotKeys(3, 0, keyHotKey_PlaybackUp, False)
         End If
     End Sub
 
@@ -507,7 +507,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotkey_PlaybackDown_Enabled = False
-            UnregisterHotKey(Main.Handle, 4)
+            RegisterHotKeys(4, 0, keyHotKey_PlaybackDown, False)
         End If
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class Settings
             doRegisterActiveHotkeys()
         Else
             boolHotKey_MasterKill_Enabled = False
-            UnregisterHotKey(Main.Handle, 2)
+            RegisterHotKeys(2, 0, keyHotKey_MasterKill, False)
         End If
     End Sub
 

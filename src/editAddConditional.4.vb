@@ -296,6 +296,10 @@ Partial Public Class EditAddConditional
         ' again for a radio that is already checked.
         If chkIfElse.CheckState = CheckState.Checked Then
             boolElse = True
+            ' The ELSE part starts with no choices, so picking the main part's item again still stores it.
+            cmb_2.SelectedIndex = -1
+            cmb_3.SelectedIndex = -1
+            cmb_4.SelectedIndex = -1
             If radIF.Checked Then
                 str1Etext = "IF"
             ElseIf radNOT.Checked Then

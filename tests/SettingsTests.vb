@@ -1,0 +1,254 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' The settings window (issue 7): options applied to the main window and kept over a restart,
+''' defaults, the INI file, the macro editor, find/replace, the macro queue file and the hotkey
+''' boxes. Module1 and the forms' controls are Friend in the program, so they are reached by name;
+''' Module1's globals are put back after every test.
+''' </summary>
+Public Class SettingsTests
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+    Private Const strRegKey As String = "SOFTWARE\Cybetor\MiniMouseMacroPro"
+    Private Shared ReadOnly Mod1 As Type = GetType(Main).Assembly.GetType("MiniMouseMacro.Module1")
+    Private ReadOnly saved As New Dictionary(Of FieldInfo, Object)
+    Private ReadOnly strDir As String = Path.Combine(Path.GetTempPath(), "mmm_settings_" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        For Each fi As FieldInfo In Mod1.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If fi.IsInitOnly Or fi.IsLiteral Then Continue For
+            Dim v As Object = fi.GetValue(Nothing)
+            If TypeOf v Is Array Then v = CType(v, Array).Clone
+            saved(fi) = v
+        Next
+        Directory.CreateDirectory(strDir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        'the test's values must not be saved by a closing settings window
+        G("boolDisableAutoSave") = True
+        For Each f As Form In New Form() {DefaultForm("Settings"), DefaultForm("Main")}
+            f.Dispose()
+        Next
+        For Each kv In saved
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
+        Directory.Delete(strDir, True)
+    End Sub
+
+    Private Shared Property G(name As String) As Object
+        Get
+            Return Mod1.GetField(name, Flags).GetValue(Nothing)
+        End Get
+        Set(value As Object)
+            Mod1.GetField(name, Flags).SetValue(Nothing, value)
+        End Set
+    End Property
+
+    Private Shared Function M(name As String, ParamArray args() As Object) As Object
+        Return Mod1.GetMethod(name, Flags).Invoke(Nothing, args)
+    End Function
+
+    'A form's control or component (WithEvents members are properties) and its routines, by name.
+    Private Shared Function F(frm As Object, name As String) As Object
+        Return frm.GetType().GetProperty(name, Flags).GetValue(frm)
+    End Function
+
+    Private Shared Function Run(frm As Object, name As String, ParamArray args() As Object) As Object
+        Return frm.GetType().GetMethod(name, Flags).Invoke(frm, args)
+    End Function
+
+    'A user's click: the box toggles itself and raises Click, as on the screen.
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Flags).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    'The program's default instance of a form on this thread (what its code means by "Settings").
+    Private Shared Function DefaultForm(name As String) As Form
+        Dim forms As Object = GetType(Main).Assembly.GetType("MiniMouseMacro.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing)
+        Return forms.GetType().GetProperty(name, Flags).GetValue(forms)
+    End Function
+
+    Private Shared Sub WaitFor(cond As Func(Of Boolean))
+        Dim dtEnd As DateTime = Now.AddSeconds(10)
+        While Not cond() And Now < dtEnd
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        Assert.True(cond(), "timed out")
+    End Sub
+
+    <Fact>
+    Public Sub OptionsShowInTheMainWindowSurviveARestartAndDefaultsComeBack()
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
+        G("boolDisableAutoSave") = False : G("boolNeverWritetoRegistry") = False
+        M("LoadSettings")
+        Dim frmMain As Form = DefaultForm("Main")
+        Dim s As Form = DefaultForm("Settings")
+        s.Show()
+        Dim strVersion As String = " " & GetType(Main).Assembly.GetName.Version.ToString
+        Assert.False(frmMain.Text.EndsWith(strVersion))
+
+        CType(F(s, "chkHideTopPanel"), CheckBox).Checked = True
+        Assert.True(G("boolHideTopPanel"))
+        Click(F(s, "chkShowVersion"))
+        Assert.True(frmMain.Text.EndsWith(strVersion))
+        Click(F(s, "chkStopPlaybackOnError"))
+        Assert.True(G("boolStopPlaybackOnError"))
+        'closing the window saves the options (auto save)
+        s.Close()
+
+        'a restart reads them back and shows them in a new settings window
+        G("boolHideTopPanel") = False : G("boolShowVersion") = False : G("boolStopPlaybackOnError") = False
+        M("LoadSettings")
+        Assert.True(G("boolHideTopPanel"))
+        Assert.True(G("boolShowVersion"))
+        Assert.True(G("boolStopPlaybackOnError"))
+        s = DefaultForm("Settings")
+        Assert.True(CType(F(s, "chkHideTopPanel"), CheckBox).Checked)
+        Assert.True(CType(F(s, "chkStopPlaybackOnError"), CheckBox).Checked)
+
+        'restore defaults, as its Yes answer does: write the defaults, read them, apply them
+        Assert.True(M("WriteDefaults_RegistrySetValue"))
+        Assert.True(M("GetSettings_registryGetValue"))
+        M("LoadActiveSettingResults")
+        Assert.False(G("boolHideTopPanel"))
+        Assert.False(G("boolStopPlaybackOnError"))
+        Assert.False(CType(F(s, "chkHideTopPanel"), CheckBox).Checked)
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
+    End Sub
+
+    <Fact>
+    Public Sub HotkeyBoxesTurnOnAndOffWithoutUser32()
+        Dim s As Form = DefaultForm("Settings")
+        s.Show()
+        Dim chk As CheckBox = F(s, "chkHotMouseCapture")
+        chk.Checked = False
+        Click(chk)
+        Assert.True(G("boolHotkey_MouseCapture_Enabled"))
+        'unchecking unregisters the hotkey; without user32 that must not throw
+        Click(chk)
+        Assert.False(G("boolHotkey_MouseCapture_Enabled"))
+        Click(F(s, "chkHotMasterKill"))
+        Click(F(s, "chkHotMasterKill"))
+    End Sub
+
+    <Fact>
+    Public Sub IniSaveAndLoadRoundTrip()
+        Dim strIni As String = Path.Combine(Path.GetDirectoryName(GetType(Main).Assembly.Location), "MMM_Settings.ini")
+        Dim strBefore As String = If(File.Exists(strIni), File.ReadAllText(strIni), Nothing)
+        Try
+            G("fntFont") = New Font(FontFamily.GenericSansSerif, 10)
+            G("boolHideBottomPanel") = True : G("boolSaveSizeonExit") = True
+            G("keyHotKey_Play") = Keys.F2 : G("strLocalPort") = "41555"
+            Assert.True(M("Save_INI"))
+            Assert.Contains("HideBottomPanel=True", File.ReadAllText(strIni))
+
+            G("boolHideBottomPanel") = False : G("boolSaveSizeonExit") = False
+            G("keyHotKey_Play") = Keys.None : G("strLocalPort") = ""
+            Assert.True(M("Read_INI"))
+            M("LoadActiveSettingResults")
+            Assert.True(G("boolHideBottomPanel"))
+            Assert.True(G("boolSaveSizeonExit"))
+            Assert.Equal(Keys.F2, G("keyHotKey_Play"))
+            Assert.Equal("41555", G("strLocalPort"))
+            Dim s As Form = DefaultForm("Settings")
+            Assert.True(CType(F(s, "chkHideBottomPanel"), CheckBox).Checked)
+            Assert.Equal("F2", CType(F(s, "lblPlayMacro_Keys"), Control).Text)
+
+            'no file: the reader says so and keeps the values
+            File.Delete(strIni)
+            Assert.False(M("Read_INI"))
+            Assert.True(G("boolHideBottomPanel"))
+        Finally
+            If strBefore Is Nothing Then File.Delete(strIni) Else File.WriteAllText(strIni, strBefore)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditorShowsTheListAndSavesItsLinesToTheList()
+        Dim frmMain As Form = DefaultForm("Main")
+        Dim lst As ListBox = F(frmMain, "lstClick_Left")
+        lst.Items.Clear()
+        lst.Items.AddRange(New Object() {"1 | 10 | 20 | 50 | Left Click", "2 | 30 | 40 | 50 | Right Click"})
+        G("strSelectedTabStartup") = "macro"
+        Dim s As Form = DefaultForm("Settings")
+        s.Show()
+        Dim rtxt As RichTextBox = F(s, "rtxtOptionsMacro")
+        Dim bw As ComponentModel.BackgroundWorker = F(s, "BWMacro")
+        WaitFor(Function() Not bw.IsBusy AndAlso rtxt.Lines.Length = 2)
+        Assert.Equal(New String() {"1 | 10 | 20 | 50 | Left Click", "2 | 30 | 40 | 50 | Right Click"}, rtxt.Lines)
+
+        rtxt.Text = "1 | 10 | 20 | 50 | Middle Click" & vbLf & vbLf & "2 | 30 | 40 | 50 | Right Click" & vbLf & "3 | 5 | 6 | 50 | Left Click"
+        G("boolMacroSaved") = True
+        Run(s, "MacroEdit_SaveToList")
+        Assert.Equal(New String() {"1 | 10 | 20 | 50 | Middle Click", "2 | 30 | 40 | 50 | Right Click", "3 | 5 | 6 | 50 | Left Click"}, lst.Items.Cast(Of String).ToArray)
+        Assert.False(G("boolMacroSaved"))
+        lst.Items.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub FindNextReplaceAndReplaceAll()
+        Using s As New Settings
+            Dim rtxt As RichTextBox = F(s, "rtxtOptionsMacro")
+            Dim txtFind As TextBox = F(s, "txtOptionsMacroFind")
+            CType(F(s, "txtOptionsMacroEditReplace"), TextBox).Text = "Middle Click"
+            rtxt.Text = "1 | Left Click" & vbLf & "2 | Right Click" & vbLf & "3 | LEFT CLICK"
+
+            'find ignores case, goes on from the selection and wraps to the top
+            txtFind.Text = "left click"
+            Assert.True(Run(s, "MacroEdit_FindNext", True))
+            Assert.Equal(4, rtxt.SelectionStart)
+            'Enter in the find box finds the next one
+            Run(s, "txtOptionsMacroFind_KeyDown", txtFind, New KeyEventArgs(Keys.Enter))
+            Assert.Equal(rtxt.Text.LastIndexOf("LEFT CLICK"), rtxt.SelectionStart)
+            Assert.True(Run(s, "MacroEdit_FindNext", False))
+            Assert.Equal(4, rtxt.SelectionStart)
+
+            'replace changes the selected match only and selects the next
+            Assert.True(Run(s, "MacroEdit_Replace"))
+            Assert.Equal("1 | Middle Click" & vbLf & "2 | Right Click" & vbLf & "3 | LEFT CLICK", rtxt.Text)
+            Assert.Equal("LEFT CLICK", rtxt.SelectedText)
+
+            'replace all counts its replacements; nothing left to find
+            rtxt.Text &= vbLf & "4 | left click"
+            Assert.Equal(2, Run(s, "MacroEdit_ReplaceAll"))
+            Assert.DoesNotContain("left click", rtxt.Text.ToLower)
+            Assert.Equal(0, Run(s, "MacroEdit_ReplaceAll"))
+            Assert.False(Run(s, "MacroEdit_FindNext", True))
+            Assert.False(Run(s, "MacroEdit_Replace"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueueExportImportRoundTripKeepsTheFreeRowLimit()
+        Using s As New Settings
+            Dim dgv As DataGridView = F(s, "DataGridViewMacroQueue")
+            dgv.Rows.Add("A", True, "/tmp/a.mmmacro", False, True, "3", False, "0")
+            dgv.Rows.Add("B", False, "/tmp/b.mmmacro", True, False, "", True, "250")
+            Dim strOut As String = Path.Combine(strDir, "queue.mmmacro")
+            Run(s, "MacroQueue_ExportFile", strOut)
+            Dim strLines() As String = File.ReadAllLines(strOut)
+            Assert.Equal(New String() {"A,True,/tmp/a.mmmacro,False,True,3,False,0", "B,False,/tmp/b.mmmacro,True,False,,True,250"}, strLines)
+
+            'import replaces the rows; check box columns come back as Booleans; short lines are skipped
+            dgv.Rows.Clear()
+            File.AppendAllText(strOut, "too,short" & vbLf)
+            Assert.Equal(2, Run(s, "MacroQueue_ImportFile", strOut))
+            Assert.Equal(True, dgv.Item(1, 0).Value)
+            Assert.Equal(True, dgv.Item(6, 1).Value)
+            Assert.Equal("250", dgv.Item(7, 1).Value)
+            Run(s, "MacroQueue_ExportFile", strOut)
+            Assert.Equal(strLines, File.ReadAllLines(strOut))
+
+            'the free version takes five rows
+            Assert.True(G("boolIsFreeVersion"))
+            File.WriteAllLines(strOut, Enumerable.Range(1, 7).Select(Function(i) "M" & i & ",True,/tmp/m" & i & ".mmmacro,False,False,0,False,0"))
+            Assert.Equal(5, Run(s, "MacroQueue_ImportFile", strOut))
+            Assert.Equal(5, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        End Using
+    End Sub
+End Class
