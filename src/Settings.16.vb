@@ -11,7 +11,7 @@ Partial Public Class Settings
     ''' </summary>
     Public Sub Step_PBOptionsMacro(ByVal i As Integer)
         Try
-            If Me.ToolStripMETop.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New setintcallback(AddressOf Step_PBOptionsMacro)
                 Me.Invoke(d, New Object() {i})
             Else

@@ -278,7 +278,7 @@ Partial Public Class Settings
 
     Public Sub SetText_rtxtOptionsMacro(ByVal [text] As String)
         Try
-            If Me.rtxtOptionsMacro.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New settextcallback(AddressOf SetText_rtxtOptionsMacro)
                 Me.Invoke(d, New Object() {[text]})
             Else
@@ -297,7 +297,7 @@ Partial Public Class Settings
     End Sub
     Public Sub SetText_rtxtOptionsMacro_color(ByVal [text] As String)
         Try
-            If Me.rtxtOptionsMacro.InvokeRequired Then
+            If Me.InvokeRequired Then
                 Dim d As New settextcallback(AddressOf SetText_rtxtOptionsMacro_color)
                 Me.Invoke(d, New Object() {[text]})
             Else
