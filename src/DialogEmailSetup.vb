@@ -5,12 +5,10 @@ Imports System.Net
 ''' Main.Condition_Run_Email_Setup:
 ''' SETUP::SERVER=host::PORT=n::SSL=True|False::USER=name::PASS=password
 ''' PASS is last so a password holding "::" stays whole. User and password come from
-''' DialogCredential and are empty when none was entered. On OK the line is kept in
-''' strEmailSetupOutput and applied at once, because SET::SEND EMAIL SETUP ignores the dialog result.
+''' DialogCredential and are empty when none was entered. On OK the line is applied at once,
+''' because SET::SEND EMAIL SETUP ignores the dialog result.
 ''' </summary>
 Public Class DialogEmailSetup
-
-    Public Property strEmailSetupOutput As String
 
     Private credEmailSetup As New NetworkCredential
 
@@ -25,16 +23,15 @@ Public Class DialogEmailSetup
     End Function
 
     ''' <summary>
-    ''' The preview hides the password; only strEmailSetupOutput carries it.
+    ''' The preview hides the password; only the line applied on OK carries it.
     ''' </summary>
-    Private Function doValidate() As Boolean
+    Private Sub doValidate()
         If credEmailSetup.Password = "" Then
             rtxtOutput.Text = doSetupLine("")
         Else
             rtxtOutput.Text = doSetupLine("********")
         End If
-        Return True
-    End Function
+    End Sub
 
     Private Sub txtServer_TextChanged(sender As Object, e As EventArgs) Handles txtServer.TextChanged
         doValidate()
@@ -67,7 +64,7 @@ Public Class DialogEmailSetup
             txtServer.Select()
             Exit Sub
         End If
-        strEmailSetupOutput = doSetupLine(credEmailSetup.Password)
+        Dim strEmailSetupOutput As String = doSetupLine(credEmailSetup.Password)
 
         ' Applied to the open main window the way the SEND EMAIL action applies a SETUP:: value.
         ' The dialog may run on the playback thread, where the Main default instance is another form.

@@ -9,7 +9,7 @@ Public Class DialogOCR
 
     Public Property strOCR As String
     ''' <summary>
-    ''' Set by the caller while the dialog serves an IF condition; the editor clears it after OK.
+    ''' The condition editor clears it after OK on the OCR object; the dialog does not read it.
     ''' </summary>
     Public Property boolOCRIF As Boolean
 

@@ -405,7 +405,6 @@ Partial Public Class EditAddConditional
                     ShowActionValue(If(DialogPixelCapture.ShowDialog() = Windows.Forms.DialogResult.OK, DialogPixelCapture.strPixelCapture, ""))
 
                 Case "OCR"
-                    DialogOCR.boolOCRIF = False
                     ShowActionValue(If(DialogOCR.ShowDialog() = Windows.Forms.DialogResult.OK, DialogOCR.strOCR, ""))
 
                 Case "REMOTE"
@@ -562,26 +561,10 @@ Partial Public Class EditAddConditional
         ElseIf File.Exists(strPath) Then
             e.Result = CStr(New FileInfo(strPath).Length)
         Else
-            e.Result = CStr(FolderSize(New DirectoryInfo(strPath)))
+            ' The sum the engine's FOLDER SIZE condition takes (Condition_RUN_FileFolderSize).
+            e.Result = CStr(Directory.GetFiles(strPath, "*", SearchOption.AllDirectories).Sum(Function(f) New FileInfo(f).Length))
         End If
     End Sub
-
-    ''' <summary>
-    ''' Bytes of every file under the folder; folders that cannot be read count as empty.
-    ''' </summary>
-    Private Function FolderSize(ByVal dir As DirectoryInfo) As Long
-        Dim lngSize As Long = 0
-        Try
-            For Each fi As FileInfo In dir.GetFiles()
-                lngSize += fi.Length
-            Next
-            For Each subDir As DirectoryInfo In dir.GetDirectories()
-                lngSize += FolderSize(subDir)
-            Next
-        Catch ex As Exception
-        End Try
-        Return lngSize
-    End Function
 
     Private Sub BWSize_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWSize.RunWorkerCompleted
         ' Clearing both flags lets TimerProcessRunning stop itself on its next tick.

@@ -27,7 +27,6 @@ Partial Class EventLog
         Me.lblEventType = New System.Windows.Forms.Label()
         Me.cmbEventType = New System.Windows.Forms.ComboBox()
         Me.chkEventScroll = New System.Windows.Forms.CheckBox()
-        Me.btnRefresh = New System.Windows.Forms.Button()
         Me.rtxtEventLog = New System.Windows.Forms.RichTextBox()
         Me.StatusStripBottom = New System.Windows.Forms.StatusStrip()
         Me.ToolStripEventCount = New System.Windows.Forms.ToolStripStatusLabel()
@@ -43,7 +42,6 @@ Partial Class EventLog
         Me.FLPTop.Controls.Add(Me.lblEventType)
         Me.FLPTop.Controls.Add(Me.cmbEventType)
         Me.FLPTop.Controls.Add(Me.chkEventScroll)
-        Me.FLPTop.Controls.Add(Me.btnRefresh)
         Me.FLPTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.FLPTop.Location = New System.Drawing.Point(0, 0)
         Me.FLPTop.Name = "FLPTop"
@@ -82,15 +80,6 @@ Partial Class EventLog
         Me.chkEventScroll.TabIndex = 2
         Me.chkEventScroll.Text = "Auto Scroll"
         Me.chkEventScroll.UseVisualStyleBackColor = True
-        '
-        'btnRefresh
-        '
-        Me.btnRefresh.Location = New System.Drawing.Point(256, 3)
-        Me.btnRefresh.Name = "btnRefresh"
-        Me.btnRefresh.Size = New System.Drawing.Size(75, 23)
-        Me.btnRefresh.TabIndex = 3
-        Me.btnRefresh.Text = "Refresh"
-        Me.btnRefresh.UseVisualStyleBackColor = True
         '
         'rtxtEventLog
         '
@@ -150,7 +139,6 @@ Partial Class EventLog
     Friend WithEvents lblEventType As Label
     Friend WithEvents cmbEventType As ComboBox
     Friend WithEvents chkEventScroll As CheckBox
-    Friend WithEvents btnRefresh As Button
     Friend WithEvents rtxtEventLog As RichTextBox
     Friend WithEvents StatusStripBottom As StatusStrip
     Friend WithEvents ToolStripEventCount As ToolStripStatusLabel

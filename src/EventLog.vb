@@ -39,10 +39,6 @@ Public Class EventLog
         boolEventScroll = chkEventScroll.Checked
     End Sub
 
-    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-        RefreshEvents(True)
-    End Sub
-
     ''' <summary>
     ''' Shows the newest events of the chosen category, at most intEventLogEntryLimit of them.
     ''' Without boolForce the text is only rebuilt when a new event has been added.

@@ -666,7 +666,6 @@ Partial Public Class Main
     ''' THEN blocks, the FOR state and strMyArray.
     ''' </summary>
     Public Sub ClearAllArrays(strWhich As String)
-        If strWhich Is Nothing Then strWhich = ""
         Select Case strWhich.ToLower
             Case "customvariables"
                 SyncLock objVariableLock
@@ -687,8 +686,6 @@ Partial Public Class Main
                 Condition_FOR_Reset()
                 strMyArray = New String() {}
                 boolMyArrayIsDefined = False
-            Case Else
-                EventArrayAdd("2|evt|Variables - ClearAllArrays: unknown array '" & strWhich & "'|evt|2", "warning")
         End Select
     End Sub
 
@@ -696,7 +693,6 @@ Partial Public Class Main
     ''' The digits of s, e.g. "12" for "STRING12".
     ''' </summary>
     Public Function CleanString(s As String) As String
-        If s Is Nothing Then Return ""
         Return New String(s.Where(Function(c) Char.IsDigit(c)).ToArray)
     End Function
 
@@ -748,7 +744,7 @@ Partial Public Class Main
             Dim strRoot As String = ""
             Dim intFirst As Integer = 0
             Dim intLast As Integer = -1
-            Dim strArgument As String = Condition_FOR_MatchPathCase(Condition_ConvertVariables(If(strOperation, ""), "").Trim)
+            Dim strArgument As String = Condition_PathOnDisk(Condition_ConvertVariables(If(strOperation, ""), "").Trim)
             Dim strError As String = ""
 
             Select Case If(strObject, "").Trim.ToUpper
@@ -898,34 +894,6 @@ Partial Public Class Main
                 End Try
         End Select
     End Sub
-
-    ''' <summary>
-    ''' The FOR path arrives upper-cased (RunConditionAction upper-cases field 4). Where the file
-    ''' system is case-sensitive and that path does not exist, each part is matched without case.
-    ''' </summary>
-    Private Function Condition_FOR_MatchPathCase(strPath As String) As String
-        Try
-            If strPath = "" OrElse File.Exists(strPath) OrElse Directory.Exists(strPath) Then Return strPath
-            Dim strRoot As String = Path.GetPathRoot(strPath)
-            If strRoot = "" OrElse Directory.Exists(strRoot) = False Then Return strPath
-            Dim strFound As String = strRoot
-            For Each strPart As String In strPath.Substring(strRoot.Length).Split(New Char() {Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar}, StringSplitOptions.RemoveEmptyEntries)
-                If Directory.Exists(strFound) = False Then Return strPath
-                Dim strMatch As String = Nothing
-                For Each strEntry As String In Directory.GetFileSystemEntries(strFound)
-                    If String.Equals(Path.GetFileName(strEntry), strPart, StringComparison.OrdinalIgnoreCase) Then
-                        strMatch = strEntry
-                        If Path.GetFileName(strEntry) = strPart Then Exit For
-                    End If
-                Next
-                If strMatch Is Nothing Then Return strPath
-                strFound = strMatch
-            Next
-            Return strFound
-        Catch ex As Exception
-            Return strPath
-        End Try
-    End Function
 
     ''' <summary>
     ''' 0-based index of the NEXT FOR that closes the FOR loop whose body starts at intFromIndex

@@ -532,9 +532,8 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' RUN MACRO INLINE: reads the macro file and runs its lines here, one after the other.
-    ''' IF / IF NOT / RUN ACTION / FOR lines go through RunConditionAction; mouse lines
-    ''' "n | X | Y | ms | action" wait ms, move the cursor and click.
+    ''' RUN MACRO INLINE: reads the macro file and runs its lines here, one after the other,
+    ''' through PlayLine as the playback loop does.
     ''' </summary>
     Private Function Condition_Run_MacroFile(strValue As String) As Boolean
         Dim strFile As String = strValue.Trim
@@ -549,52 +548,15 @@ Partial Public Class Main
         For Each strLine As String In strLines
             If boolStop = True Then Exit For
             If strLine.Trim = "" Then Continue For
-            Dim strFields As String() = Split(strLine, strDelim)
-            If strFields.Count < 3 Then Continue For
-            Select Case strFields(1).Trim.ToUpper
-                Case "IF", "IF NOT", "RUN ACTION", "FOR"
-                    RunConditionAction(strLine, False)
-                Case Else
-                    Condition_Run_MacroFile_MouseLine(strFields)
-            End Select
+            PlayLine(strLine)
             If boolRunErrors = True Then
-                strErrorBack = " - RUN MACRO INLINE (" & strFile & ") line " & strFields(0) & strErrorBack
+                strErrorBack = " - RUN MACRO INLINE (" & strFile & ") line " & Split(strLine, strDelim)(0) & strErrorBack
                 Return False
             End If
         Next
         boolRunErrors = boolRunErrorsBefore
         Return True
     End Function
-
-    Private Sub Condition_Run_MacroFile_MouseLine(strFields As String())
-        If strFields.Count < 5 Then Exit Sub
-        Dim intDelay As Integer
-        If IsNumeric(strFields(3)) Then intDelay = CInt(strFields(3))
-        ' The delay is slept in short steps so a stop is honoured.
-        Dim timeEnd As DateTime = Now.AddMilliseconds(intDelay)
-        While Now < timeEnd
-            If boolStop = True Then Exit Sub
-            Thread.Sleep(Math.Min(50, Math.Max(1, CInt((timeEnd - Now).TotalMilliseconds))))
-        End While
-        Dim strX As String = strFields(1).Trim
-        Dim strY As String = strFields(2).Trim
-        If IsNumeric(strX) And IsNumeric(strY) Then
-            Cursor.Position = New Point(CInt(strX), CInt(strY))
-        End If
-        Dim strLineAction As String = String.Join(strDelim, strFields, 4, strFields.Count - 4).Trim
-        Try
-            Select Case strLineAction.ToUpper
-                Case "LEFT CLICK" : LeftClick()
-                Case "RIGHT CLICK" : RightClick()
-                Case "MIDDLE CLICK" : MiddleClick()
-                Case "MOUSE MOVEMENT"
-                Case Else
-                    EventArrayAdd("2|evt|Macro action - RUN MACRO INLINE: '" & strLineAction & "' is not run inline (line " & strFields(0) & ")|evt|2", "warning")
-            End Select
-        Catch ex As Exception
-            EventArrayAdd("3|evt|Macro action - RUN MACRO INLINE: " & strLineAction & " failed: " & ex.Message & "|evt|1", "err")
-        End Try
-    End Sub
 
     ''' <summary>
     ''' Keyboard Entry (Ctrl+K), also used by EditAddConditional for KEYBOARD KEYPRESS (it sets

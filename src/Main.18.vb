@@ -243,16 +243,11 @@ Partial Public Class Main
             Dim strLoad As String = strPassValue
             strPassValue = ""
             If strLoad.ToLower.StartsWith("http://") Or strLoad.ToLower.StartsWith("https://") Then
-                Try
-                    Dim strText As String = NextUpdateInfo(strLoad)
-                    lstClick_Left.Items.Clear()
-                    For Each strL As String In strText.Replace(vbCr, "").Split(CChar(vbLf))
-                        If strL.Trim <> "" Then lstClick_Left.Items.Add(strL)
-                    Next
-                Catch ex As Exception
-                    EventArrayAdd("3|evt|Load Macro from URL failed: " & ex.Message & "|evt|1", "err")
-                    Exit Sub
-                End Try
+                strPassValue = NextUpdateInfo(strLoad)
+                boollstClickPassClear = True
+                boollstClickPassAddRows = True
+                lstClick_Left_passinfo(0)
+                strPassValue = ""
             Else
                 LoadMacroFile(strLoad)
             End If

@@ -7,7 +7,6 @@ Imports System.IO
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Private Const strRegKey As String = "HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\"
     Private boolMassChangeKeyWait As Boolean
     Private strIndent As String = "       "
 
@@ -99,11 +98,8 @@ Partial Public Class Main
     Private Function GetRecentMacros() As List(Of String)
         Dim lst As New List(Of String)
         For i As Integer = 0 To 9
-            Try
-                Dim o As Object = My.Computer.Registry.GetValue(strRegKey, "Recent Macro " & i, "")
-                If o IsNot Nothing AndAlso CStr(o) <> "" Then lst.Add(CStr(o))
-            Catch ex As Exception
-            End Try
+            Dim o As Object = GetSettings_registryGet("Recent Macro " & i)
+            If TypeOf o Is String AndAlso CStr(o) <> "" Then lst.Add(CStr(o))
         Next
         Return lst
     End Function
@@ -425,12 +421,9 @@ Partial Public Class Main
     Private Sub KeyboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KeyboardToolStripMenuItem.Click
         If lstClick_Left.SelectedIndices.Count = 0 Or BWKeyCaptureEvents.IsBusy Then Exit Sub
         strCapturedKeyLine = ""
-        strPassValue = ""
-        boolConditionalKeyboardKeypress = False
         boolFromEditAddConditional = False
-        boolLClick_StopCatch = False
         boolMassChangeKeyWait = True
-        BWKeyCaptureEvents.RunWorkerAsync()
+        ctrl_k()
         TimerMassChangeWait.Start()
         SetText_lblConditionProgress("Press a key")
     End Sub

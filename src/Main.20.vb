@@ -61,13 +61,8 @@ Partial Public Class Main
         If LoopToolStripMenuItem.Checked <> chkLoopMacro.Checked Then LoopToolStripMenuItem.Checked = chkLoopMacro.Checked
     End Sub
 
-    Private Sub LoopToolStripMenuItem_CheckedChanged(sender As Object, e As EventArgs) Handles LoopToolStripMenuItem.CheckedChanged
+    Private Sub LoopToolStripMenuItem_CheckedChanged(sender As Object, e As EventArgs) Handles LoopToolStripMenuItem.CheckedChanged, LoopToolStripMenuItem.Click
         If chkLoopMacro.Checked <> LoopToolStripMenuItem.Checked Then chkLoopMacro.Checked = LoopToolStripMenuItem.Checked
-    End Sub
-
-    Private Sub LoopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoopToolStripMenuItem.Click
-        ' CheckOnClick has already flipped the item; the check box follows it.
-        chkLoopMacro.Checked = LoopToolStripMenuItem.Checked
     End Sub
 
     ''' <summary>
@@ -280,12 +275,7 @@ Partial Public Class Main
 
     Private Sub chkOnTop_Click(sender As Object, e As EventArgs) Handles chkOnTop.Click
         boolIsOnTop = chkOnTop.Checked
-        Try
-            Dim lngRet As Long = SetTopMostWindow(Me.Handle, boolIsOnTop)
-        Catch ex As Exception
-            EventArrayAdd("2|evt|On top: SetTopMostWindow failed: " & ex.Message & "|evt|2", "war")
-        End Try
-        Me.TopMost = boolIsOnTop
+        Dim lngRet As Long = SetTopMostWindow(Me.Handle, boolIsOnTop)
     End Sub
 
     Private Sub HideToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HideToolStripMenuItem.Click
@@ -378,13 +368,7 @@ Partial Public Class Main
         If boolDisableUpdateCheck Then Exit Sub
         If UpdateCheck(strUpdateUri) = False Then Exit Sub
         Dim strInfo As String = NextUpdateInfo(strUpdateUri)
-        Dim strFirst As String = ""
-        For Each strL As String In strInfo.Replace(vbCr, "").Split(CChar(vbLf))
-            If strL.Trim <> "" Then
-                strFirst = strL.Trim
-                Exit For
-            End If
-        Next
+        Dim strFirst As String = strInfo.Trim.Replace(vbCr, "").Split(CChar(vbLf))(0).Trim
         Dim v As Version = Nothing
         If Version.TryParse(strFirst, v) Then
             e.Result = v > My.Application.Info.Version

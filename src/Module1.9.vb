@@ -608,55 +608,42 @@ Partial Module Module1
     End Function
 
     Private Function RegReadBool(regKey As Microsoft.Win32.RegistryKey, strName As String, ByRef boolTarget As Boolean) As Boolean
-        Try
-            Dim objValue As Object = regKey.GetValue(strName)
-            If objValue Is Nothing Then Return False
-            Dim boolValue As Boolean
-            If Boolean.TryParse(objValue.ToString.Trim, boolValue) Then
-                boolTarget = boolValue
-                Return True
-            ElseIf IsNumeric(objValue) Then
-                boolTarget = CBool(objValue)
-                Return True
-            End If
-        Catch ex As Exception
-        End Try
+        Dim strValue As String = Nothing
+        If RegReadString(regKey, strName, strValue) = False Then Return False
+        Dim boolValue As Boolean
+        If Boolean.TryParse(strValue.Trim, boolValue) Then
+            boolTarget = boolValue
+            Return True
+        ElseIf IsNumeric(strValue) Then
+            boolTarget = CBool(strValue)
+            Return True
+        End If
         Return False
     End Function
 
     Private Function RegReadInt(regKey As Microsoft.Win32.RegistryKey, strName As String, ByRef intTarget As Integer) As Boolean
-        Try
-            Dim objValue As Object = regKey.GetValue(strName)
-            If objValue Is Nothing Then Return False
-            Dim intValue As Integer
-            If Integer.TryParse(objValue.ToString.Trim, intValue) Then
-                intTarget = intValue
-                Return True
-            End If
-        Catch ex As Exception
-        End Try
-        Return False
+        Dim strValue As String = Nothing
+        If RegReadString(regKey, strName, strValue) = False Then Return False
+        Dim intValue As Integer
+        If Integer.TryParse(strValue.Trim, intValue) = False Then Return False
+        intTarget = intValue
+        Return True
     End Function
 
     Private Function RegReadDecimal(regKey As Microsoft.Win32.RegistryKey, strName As String, ByRef decTarget As Decimal) As Boolean
-        Try
-            Dim objValue As Object = regKey.GetValue(strName)
-            If objValue Is Nothing Then Return False
-            Dim decValue As Decimal
-            If Decimal.TryParse(objValue.ToString.Trim, decValue) Then
-                decTarget = decValue
-                Return True
-            End If
-        Catch ex As Exception
-        End Try
-        Return False
+        Dim strValue As String = Nothing
+        If RegReadString(regKey, strName, strValue) = False Then Return False
+        Dim decValue As Decimal
+        If Decimal.TryParse(strValue.Trim, decValue) = False Then Return False
+        decTarget = decValue
+        Return True
     End Function
 
     Private Function RegReadKey(regKey As Microsoft.Win32.RegistryKey, strName As String, ByRef keyTarget As Keys) As Boolean
+        Dim strValue As String = Nothing
+        If RegReadString(regKey, strName, strValue) = False Then Return False
         Try
-            Dim objValue As Object = regKey.GetValue(strName)
-            If objValue Is Nothing Then Return False
-            Dim strValue As String = objValue.ToString.Trim
+            strValue = strValue.Trim
             Dim keyValue As Keys
             If IsNumeric(strValue) Then
                 keyValue = CType(CInt(strValue), Keys)

@@ -118,18 +118,9 @@ Partial Public Class Settings
     End Sub
 
     Private Sub chkDisableEventLogging_CheckedChanged(sender As Object, e As EventArgs) Handles chkDisableEventLogging.CheckedChanged
-        ' The box reads "Enable Event Logging", so checked means logging is on.
-        boolEventLoggingEnabled = chkDisableEventLogging.Checked
-        If boolEventLoggingEnabled = True Then
-            picToggleOnOff.Image = My.Resources.ToggleOn
-        Else
-            picToggleOnOff.Image = My.Resources.toggleOff
-        End If
-        Try
-            EventLog.FLPTop.Enabled = boolEventLoggingEnabled
-        Catch ex As Exception
-
-        End Try
+        ' The box reads "Enable Event Logging", so checked means logging is on. The toggle picture
+        ' flips the same flag and sets this box to match, so it does not run again.
+        If chkDisableEventLogging.Checked <> boolEventLoggingEnabled Then picToggleOnOff_Click(picToggleOnOff, EventArgs.Empty)
     End Sub
 
     Private Sub chkDisableTaskTrayIcon_Click(sender As Object, e As EventArgs) Handles chkDisableTaskTrayIcon.Click

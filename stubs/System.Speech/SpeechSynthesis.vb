@@ -5,7 +5,6 @@ Imports System.Diagnostics
 Namespace System.Speech.Synthesis
 
     Public Enum VoiceGender
-        NotSet = 0
         Male = 1
         Female = 2
         Neutral = 3
@@ -32,24 +31,13 @@ Namespace System.Speech.Synthesis
     End Class
 
     Public Class SpeechSynthesizer
-        Implements IDisposable
-
         Private Const strSpeakCommand As String = "espeak-ng"
         Private strVoice As String = "en"
-        Private intRate As Integer
 
         ''' <summary>
         ''' -10 to 10, as on Windows. 0 is espeak-ng's default of 175 words per minute.
         ''' </summary>
         Public Property Rate As Integer
-            Get
-                Return intRate
-            End Get
-            Set(value As Integer)
-                If value < -10 Or value > 10 Then Throw New ArgumentOutOfRangeException("Rate")
-                intRate = value
-            End Set
-        End Property
 
         ''' <summary>
         ''' espeak-ng voice variants: m3 for male, f3 for female; child and teen voices are
@@ -91,7 +79,7 @@ Namespace System.Speech.Synthesis
             Dim psi As New ProcessStartInfo(strSpeakCommand)
             ' Words per minute from the rate: each step is about 7 percent, so -10 is half speed
             ' and 10 double speed.
-            Dim intWordsPerMinute As Integer = CInt(175 * Math.Pow(2, intRate / 10))
+            Dim intWordsPerMinute As Integer = CInt(175 * Math.Pow(2, Rate / 10))
             ' The text goes in on standard input, so no quoting of the text is needed.
             psi.Arguments = "--stdin -v " & strVoice & " -s " & intWordsPerMinute
             psi.UseShellExecute = False
@@ -102,9 +90,6 @@ Namespace System.Speech.Synthesis
             p.StandardInput.Close()
             Return p
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
 End Namespace

@@ -9,19 +9,8 @@ Imports System.IO
 Namespace Tesseract
 
     Public Enum EngineMode
-        TesseractOnly = 0
-        LstmOnly = 1
-        TesseractAndLstm = 2
         [Default] = 3
     End Enum
-
-    Public Class TesseractException
-        Inherits Exception
-
-        Public Sub New(message As String)
-            MyBase.New(message)
-        End Sub
-    End Class
 
     ''' <summary>
     ''' An image handed to the engine. It is kept as a PNG file for the tesseract command.
@@ -101,7 +90,7 @@ Namespace Tesseract
             strDataPath = datapath.Replace("\"c, Path.DirectorySeparatorChar).TrimEnd(Path.DirectorySeparatorChar)
             strLanguage = language
             If File.Exists(strTesseractCommand) = False Or File.Exists(Path.Combine(strDataPath, language & ".traineddata")) = False Then
-                Throw New TesseractException("Failed to initialise tesseract engine.")
+                Throw New Exception("Failed to initialise tesseract engine.")
             End If
         End Sub
 
@@ -118,7 +107,7 @@ Namespace Tesseract
                 Dim strOut As String = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
                 If p.ExitCode <> 0 Then
-                    Throw New TesseractException("Failed to process image: " & errTask.Result.Trim())
+                    Throw New Exception("Failed to process image: " & errTask.Result.Trim())
                 End If
                 ' tesseract ends its output with a form feed; the wrapper's text does not.
                 Return New Page(strOut.Replace(vbFormFeed, ""))
