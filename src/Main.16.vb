@@ -339,8 +339,8 @@ Partial Public Class Main
     ''' condition editor builds it) or "path": the file, or the folder whose files (with
     ''' subfolders) are processed. Each file is replaced by its encrypted or decrypted form.
     ''' Without a key in the value strPasswordKey (PasswordDialog) is used; when none is set the
-    ''' dialog asks for it. An encrypted file holds a random salt, the IV and the AES-256 data; the AES key is
-    ''' derived from the key and the salt.
+    ''' dialog asks for it. An encrypted file holds a random salt, a key check, the IV and the AES-256 data; the
+    ''' AES key and the key check are derived from the key and the salt.
     ''' </summary>
     Private Function Condition_Run_EncryptDecrypt(boolEncrypt As Boolean, strValue As String, boolFolder As Boolean) As Boolean
         Dim strMode As String = If(boolEncrypt, "ENCRYPT", "DECRYPT")
@@ -409,12 +409,13 @@ Partial Public Class Main
             rng.GetBytes(bytSalt)
         End Using
         Using aes As Aes = Aes.Create()
-            Using keyGen As New Rfc2898DeriveBytes(strKey, bytSalt, intAesIterations)
-                aes.Key = keyGen.GetBytes(32)
-            End Using
-            aes.GenerateIV()
             Using ms As New MemoryStream()
                 ms.Write(bytSalt, 0, bytSalt.Length)
+                Using keyGen As New Rfc2898DeriveBytes(strKey, bytSalt, intAesIterations)
+                    aes.Key = keyGen.GetBytes(32)
+                    ms.Write(keyGen.GetBytes(16), 0, 16)
+                End Using
+                aes.GenerateIV()
                 ms.Write(aes.IV, 0, aes.IV.Length)
                 Using cs As New CryptoStream(ms, aes.CreateEncryptor(), CryptoStreamMode.Write)
                     cs.Write(bytPlain, 0, bytPlain.Length)
@@ -426,19 +427,20 @@ Partial Public Class Main
     End Function
 
     Private Function Condition_AesDecrypt(bytCipher As Byte(), strKey As String) As Byte()
-        If bytCipher.Length < intAesSaltLength + 16 Then Throw New CryptographicException("Data too short")
+        If bytCipher.Length < intAesSaltLength + 32 Then Throw New CryptographicException("Data too short")
         Dim bytSalt(intAesSaltLength - 1) As Byte
         Dim bytIV(15) As Byte
         Array.Copy(bytCipher, 0, bytSalt, 0, intAesSaltLength)
-        Array.Copy(bytCipher, intAesSaltLength, bytIV, 0, 16)
+        Array.Copy(bytCipher, intAesSaltLength + 16, bytIV, 0, 16)
         Using aes As Aes = Aes.Create()
             Using keyGen As New Rfc2898DeriveBytes(strKey, bytSalt, intAesIterations)
                 aes.Key = keyGen.GetBytes(32)
+                If Not keyGen.GetBytes(16).SequenceEqual(bytCipher.Skip(intAesSaltLength).Take(16)) Then Throw New CryptographicException("Wrong key")
             End Using
             aes.IV = bytIV
             Using ms As New MemoryStream()
                 Using cs As New CryptoStream(ms, aes.CreateDecryptor(), CryptoStreamMode.Write)
-                    cs.Write(bytCipher, intAesSaltLength + 16, bytCipher.Length - intAesSaltLength - 16)
+                    cs.Write(bytCipher, intAesSaltLength + 32, bytCipher.Length - intAesSaltLength - 32)
                     cs.FlushFinalBlock()
                     Return ms.ToArray()
                 End Using
