@@ -604,6 +604,7 @@ Partial Public Class Main
 
             Else
                 'lets open the image and point it to the array
+                strImageLocationPath = Condition_PathOnDisk(strImageLocationPath)
                 If Not My.Computer.FileSystem.FileExists(strImageLocationPath) Then
                     strErrorBack = " - '" & strImageLocationPath & "' not found"
                     boolRunErrors = True

@@ -46,6 +46,20 @@ Partial Public Class Main
             If Condition_CheckWholeVariableResultsForVars(strObject) Or strObject.ToUpper.Contains("BOOLEAN VARIABLE") Or strObject.ToUpper = "INPUT BOX" Then
                 Return strValue
             End If
+            ' OCR, MYSQL and PIXEL CAPTURE name the variable they fill in a "to string" / "to variable"
+            ' part, FILE HASH in a %name% part after the source, INPUT FROM FILE in the first of its
+            ' three parts: that part keeps the name as written, the other parts are converted.
+            Dim strAction As String = strObject.ToUpper
+            If strAction = "OCR" Or strAction = "MYSQL" Or strAction = "PIXEL CAPTURE" Or strAction = "FILE HASH" Or strAction = "INPUT FROM FILE" Then
+                Dim strParts As String() = Split(strValue, "::")
+                For intPart As Integer = 0 To strParts.Length - 1
+                    Dim strPart As String = strParts(intPart).Trim.ToUpper
+                    If Not (strPart.StartsWith("TO STRING ") Or strPart.StartsWith("TO VARIABLE ") Or (strAction = "FILE HASH" And intPart > 0 And strPart.StartsWith("%") And strPart.EndsWith("%")) Or (strAction = "INPUT FROM FILE" And intPart = 0 And strParts.Length = 3)) Then
+                        strParts(intPart) = Condition_ConvertVariables(strParts(intPart), "")
+                    End If
+                Next
+                Return String.Join("::", strParts)
+            End If
         End If
         Try
             Dim sbResult As New StringBuilder

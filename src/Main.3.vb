@@ -1421,6 +1421,7 @@ Partial Public Class Main
                 If boolOperation_FileContains = True Then
                     strConditionalDisplay = "Searching string"
                     Dim info As ReadOnlyCollection(Of String)
+                    strCondition = Condition_PathOnDisk(strCondition)
                     ' FILES CONTAINS STRING searches every file directly inside the folder in
                     ' field 3, and the -R form also searches its subfolders. ignoreCase is False,
                     ' so the search text must match in case.

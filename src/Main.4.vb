@@ -2307,6 +2307,7 @@ Partial Public Class Main
                     'format: filepath
                     EventArrayAdd("42|evt|Macro action - Input from File: (" & strValue & ")|evt|2", "macro")
                     Dim strSplit As String() = Split(strValue.ToLower, "::")
+                    strSplit(strSplit.Count - 1) = Condition_PathOnDisk(strSplit(strSplit.Count - 1))
                     Dim strVariableAssign As String
                     Dim strFilePath As String
                     Dim boolRefreshValue As Boolean

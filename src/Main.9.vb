@@ -104,21 +104,19 @@ Partial Public Class Main
                             blnFromVariable = True
                         End If
                     ElseIf itm.ToLower.StartsWith("to ") Then
-                        ' From here the item is lowercased, so the variable name and the output
-                        ' file path are kept in lower case.
-                        itm = itm.ToLower
-                        If itm.Trim.StartsWith("to string ") Then
+                        ' Only the test is lowercased, so the output file path keeps its case.
+                        If itm.ToLower.Trim.StartsWith("to string ") Then
                             strStringVariable = itm.Trim.Remove(0, 10)
                             ' Wraps the name in percent signs, e.g. "result" becomes "%result%". A
                             ' name that already has them is left unchanged.
                             If strStringVariable.StartsWith("%") = False Then strStringVariable = "%" & strStringVariable
                             If strStringVariable.EndsWith("%") = False Then strStringVariable = strStringVariable & "%"
                             blnToStringVariable = True
-                        ElseIf itm.Trim.StartsWith("to file append ") Then
+                        ElseIf itm.ToLower.Trim.StartsWith("to file append ") Then
                             blnAppendOutptutFile = True
                             strFullPathToFileOutput = itm.Trim.Remove(0, 15)
                             blnToFile = True
-                        ElseIf itm.Trim.StartsWith("to file ") Then
+                        ElseIf itm.ToLower.Trim.StartsWith("to file ") Then
                             strFullPathToFileOutput = itm.Trim.Remove(0, 8)
                             blnToFile = True
                         Else
@@ -458,7 +456,7 @@ Partial Public Class Main
                 ' WriteAllText appends when blnAppendOutptutFile is True and overwrites otherwise.
                 If blnToFile = True Then
                     '(blnAppendOutptutFile) 
-                    My.Computer.FileSystem.WriteAllText(strFullPathToFileOutput, strOCROutput, blnAppendOutptutFile)
+                    My.Computer.FileSystem.WriteAllText(Condition_PathOnDisk(strFullPathToFileOutput), strOCROutput, blnAppendOutptutFile)
                     'if string var
                 ElseIf blnToStringVariable Then
                     If Condition_RUN_DeclareVariables(strStringVariable, strOCROutput, "string") = True Then

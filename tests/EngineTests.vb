@@ -130,6 +130,35 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub ActionsFillTheNamedVariableFromMixedCasePaths()
+        ' the value names the variable to fill, and the upper-/lower-cased paths are found on disk
+        Dim strData As String = Path.Combine(strDir, "Data")
+        Dim strIn As String = Path.Combine(strData, "Sub", "In.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(strIn))
+        File.WriteAllText(strIn, "needle")
+        Using bmp As New Bitmap(4, 4)
+            bmp.Save(Path.Combine(strData, "Img.png"), Imaging.ImageFormat.Png)
+        End Using
+        Try
+            Dim errs = Play("RUN ACTION | DEFINE STRING VARIABLE | %STRING1%::OLD",
+                            "RUN ACTION | DEFINE STRING VARIABLE | %STRING4%::old4",
+                            "RUN ACTION | PIXEL CAPTURE | At Location [X:1 Y:1]::To variable %STRING1%",
+                            "RUN ACTION | INPUT FROM FILE | %STRING4%::norefresh::" & strIn,
+                            "RUN ACTION | FILE HASH | " & strIn & "::MD5::%h%",
+                            "RUN ACTION | FILE HASH | " & strIn & "::SHA1::%h%",
+                            "RUN ACTION | DEFINE PIXEL RANGE VARIABLE | %IMG1%::From image " & Path.Combine(strData, "Img.png"),
+                            "IF | FOLDER | " & strData & " | FILES CONTAINS STRING -R | needle | " & Out("found"),
+                            "RUN ACTION | " & Out("%STRING1% %STRING4% %h% %OLD%"))
+            Assert.Empty(errs)
+            Assert.Matches("^found,Color \[R=\d+, G=\d+, B=\d+\] needle [0-9A-F]{40} %OLD%$", Written())
+        Finally
+            frmMain.ClearAllArrays("customvariables")
+            frmMain.Condition_RUN_DeclareVariables("%STRING1%", "", "string")
+            frmMain.Condition_RUN_DeclareVariables("%STRING4%", "", "string")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SystemConditionsTestProcessPortAndClipboard()
         Dim lsnOpen As New TcpListener(IPAddress.Loopback, 0)
         Dim lsnClosed As New TcpListener(IPAddress.Loopback, 0)
@@ -207,14 +236,15 @@ Public Class EngineTests
         Dim strTable As String = "mmm_engine_" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim strConn As String = "127.0.0.1::mmm_test::mmm::mmm::"
         Try
-            Dim errs = Play("RUN ACTION | MYSQL | EXECUTE::" & strConn & "CREATE TABLE " & strTable & " (v VARCHAR(50))",
+            Dim errs = Play("RUN ACTION | DEFINE STRING VARIABLE | %STRING2%::x",
+                            "RUN ACTION | MYSQL | EXECUTE::" & strConn & "CREATE TABLE " & strTable & " (v VARCHAR(50))",
                             "RUN ACTION | MYSQL | EXECUTE::" & strConn & "INSERT INTO " & strTable & " VALUES ('from macro')",
-                            "RUN ACTION | MYSQL | QUERY::" & strConn & "SELECT v FROM " & strTable & "::TO STRING STRING2",
+                            "RUN ACTION | MYSQL | QUERY::" & strConn & "SELECT v FROM " & strTable & "::TO STRING %STRING2%",
                             "RUN ACTION | " & Out("%STRING2%"),
                             "RUN ACTION | MYSQL | QUERY::127.0.0.1::mmm_test::mmm::wrong::SELECT 1")
             Assert.Contains("from macro", Written())
             Assert.Equal(1, errs.Count)
-            Assert.Contains("Line 5", errs(0))
+            Assert.Contains("Line 6", errs(0))
         Finally
             Play("RUN ACTION | MYSQL | EXECUTE::" & strConn & "DROP TABLE IF EXISTS " & strTable)
             frmMain.Condition_RUN_DeclareVariables("%STRING2%", "", "string")
@@ -233,9 +263,12 @@ Public Class EngineTests
             End Using
             bmp.Save(strImage, Imaging.ImageFormat.Png)
         End Using
-        Dim strMacro As String = MacroFile({"IF | OCR | FROM IMAGE " & strImage & "::LANG ENG | TEXT CONTAINS | hello | " & Out("ocr"),
+        Directory.CreateDirectory(Path.Combine(strDir, "Ocr"))
+        Dim strMacro As String = MacroFile({"RUN ACTION | DEFINE STRING VARIABLE | %STRING2%::OLD",
+                                            "IF | OCR | FROM IMAGE " & strImage & "::LANG ENG::to string %STRING2% | TEXT CONTAINS | hello | " & Out("ocr"),
                                             "IF | OCR | FROM IMAGE " & strImage & "::LANG ENG | TEXT CONTAINS | goodbye | " & Out("wrong ocr"),
-                                            "RUN ACTION | OCR | FROM IMAGE " & strImage & "::TO FILE " & Path.Combine(strDir, "ocr.txt")})
+                                            "RUN ACTION | " & Out("%STRING2%"),
+                                            "RUN ACTION | OCR | FROM IMAGE " & strImage & "::TO FILE " & Path.Combine(strDir, "Ocr", "Ocr.txt")})
         Dim strBase As String = AppDomain.CurrentDomain.BaseDirectory
         Dim strTess As String = Path.Combine(strBase, "tessdata")
         Dim boolMade As Boolean = Not Directory.Exists(strTess)
@@ -250,8 +283,8 @@ Public Class EngineTests
             Using p As Process = Process.Start(psi)
                 Assert.True(p.WaitForExit(60000), "the program did not end")
             End Using
-            Assert.Equal("ocr", Written())
-            Assert.Contains("HELLO", File.ReadAllText(Path.Combine(strDir, "ocr.txt")))
+            Assert.StartsWith("ocr,HELLO", Written())
+            Assert.Contains("HELLO", File.ReadAllText(Path.Combine(strDir, "Ocr", "Ocr.txt")))
         Finally
             If boolMade Then Directory.Delete(strTess, True)
         End Try
