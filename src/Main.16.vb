@@ -26,7 +26,8 @@ Partial Public Class Main
     ''' <summary>
     ''' RunConditionAction upper-cases most condition values, paths included. Windows does not
     ''' mind; where names are case-sensitive a path that is not found as given is looked up part
-    ''' by part without case. It is returned unchanged when that finds nothing.
+    ''' by part without case. A path whose last part is not there yet (a file to write) gets the
+    ''' folder found. It is returned unchanged when that finds nothing.
     ''' </summary>
     Private Function Condition_PathOnDisk(strPath As String) As String
         If strPath = "" OrElse File.Exists(strPath) OrElse Directory.Exists(strPath) Then Return strPath
@@ -34,7 +35,8 @@ Partial Public Class Main
         Try
             Dim strFull As String = Path.GetFullPath(strPath.Replace("\"c, "/"c))
             Dim strFound As String = Path.GetPathRoot(strFull)
-            For Each strPart As String In strFull.Substring(strFound.Length).Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
+            Dim strParts As String() = strFull.Substring(strFound.Length).Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
+            For Each strPart As String In strParts
                 Dim strNext As String = Nothing
                 For Each strEntry As String In Directory.GetFileSystemEntries(strFound)
                     If String.Compare(Path.GetFileName(strEntry), strPart, True) = 0 Then
@@ -42,7 +44,7 @@ Partial Public Class Main
                         If Path.GetFileName(strEntry) = strPart Then Exit For
                     End If
                 Next
-                If strNext Is Nothing Then Return strPath
+                If strNext Is Nothing Then Return If(strPart Is strParts.Last, Path.Combine(strFound, strPart), strPath)
                 strFound = strNext
             Next
             Return strFound

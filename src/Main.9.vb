@@ -104,19 +104,21 @@ Partial Public Class Main
                             blnFromVariable = True
                         End If
                     ElseIf itm.ToLower.StartsWith("to ") Then
-                        ' Only the test is lowercased, so the output file path keeps its case.
-                        If itm.ToLower.Trim.StartsWith("to string ") Then
+                        ' From here the item is lowercased, so the variable name and the output
+                        ' file path are kept in lower case.
+                        itm = itm.ToLower
+                        If itm.Trim.StartsWith("to string ") Then
                             strStringVariable = itm.Trim.Remove(0, 10)
                             ' Wraps the name in percent signs, e.g. "result" becomes "%result%". A
                             ' name that already has them is left unchanged.
                             If strStringVariable.StartsWith("%") = False Then strStringVariable = "%" & strStringVariable
                             If strStringVariable.EndsWith("%") = False Then strStringVariable = strStringVariable & "%"
                             blnToStringVariable = True
-                        ElseIf itm.ToLower.Trim.StartsWith("to file append ") Then
+                        ElseIf itm.Trim.StartsWith("to file append ") Then
                             blnAppendOutptutFile = True
                             strFullPathToFileOutput = itm.Trim.Remove(0, 15)
                             blnToFile = True
-                        ElseIf itm.ToLower.Trim.StartsWith("to file ") Then
+                        ElseIf itm.Trim.StartsWith("to file ") Then
                             strFullPathToFileOutput = itm.Trim.Remove(0, 8)
                             blnToFile = True
                         Else

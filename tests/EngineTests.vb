@@ -284,7 +284,7 @@ Public Class EngineTests
                 Assert.True(p.WaitForExit(60000), "the program did not end")
             End Using
             Assert.StartsWith("ocr,HELLO", Written())
-            Assert.Contains("HELLO", File.ReadAllText(Path.Combine(strDir, "Ocr", "Ocr.txt")))
+            Assert.Contains("HELLO", File.ReadAllText(Path.Combine(strDir, "Ocr", "ocr.txt")))
         Finally
             If boolMade Then Directory.Delete(strTess, True)
         End Try
