@@ -458,7 +458,7 @@ Partial Public Class Main
                 ' WriteAllText appends when blnAppendOutptutFile is True and overwrites otherwise.
                 If blnToFile = True Then
                     '(blnAppendOutptutFile) 
-                    My.Computer.FileSystem.WriteAllText(strFullPathToFileOutput, strOCROutput, blnAppendOutptutFile)
+                    My.Computer.FileSystem.WriteAllText(Condition_PathOnDisk(strFullPathToFileOutput), strOCROutput, blnAppendOutptutFile)
                     'if string var
                 ElseIf blnToStringVariable Then
                     If Condition_RUN_DeclareVariables(strStringVariable, strOCROutput, "string") = True Then
