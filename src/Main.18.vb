@@ -24,6 +24,8 @@ Partial Public Class Main
     Private lstPlayErrors As New List(Of String)
     Private boolShrunkForPlay As Boolean
     Private boolArgExitOnEnd As Boolean          ' /e or the quick launch "exit" option
+    Private intMQ_Next As Integer = -1           ' next Macro Queue row to play, -1 = no queue playing
+    Private intMQ_Pass As Integer                ' times the Macro Queue has started again
 
     ' Recorder state
     Private boolRecordingNow As Boolean
@@ -254,6 +256,9 @@ Partial Public Class Main
             Me.BeginInvoke(New MethodInvoker(AddressOf DoPlay))
             Exit Sub
         End If
+        ' A stop or the queue's OFF switch ends the Macro Queue; otherwise its next row plays.
+        If boolStop Or Not boolMacroQueue Then intMQ_Next = -1
+        If PlayMacroQueueRow(True) Then Exit Sub
         If boolArgExitOnEnd Or boolExitAfterMacro Then Me.Close()
     End Sub
 
@@ -765,6 +770,37 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
+    ''' Loads the next enabled Macro Queue row from intMQ_Next (name|on|location|min|loop|loop count|
+    ''' delay|delay ms, as btnMQSave_Click writes it) and plays it with its options. After the last
+    ''' row, queue loop starts the queue again, intMQ_Loop times. The free edition plays the first 5
+    ''' rows. False when the queue is done.
+    ''' </summary>
+    Private Function PlayMacroQueueRow(boolPlay As Boolean) As Boolean
+        If intMQ_Next < 0 Or strMQ_Row Is Nothing Then Return False
+        For i As Integer = intMQ_Next To UBound(strMQ_Row)
+            If boolIsFreeVersion = True And i > 4 Then Exit For
+            Dim f() As String = Split(strMQ_Row(i), "|")
+            If f.Length >= 8 AndAlso f(2) <> "" AndAlso CBool(f(1)) Then
+                intMQ_Next = i + 1
+                Dim intLoop As Integer = -1
+                chkLoopMacro.Checked = False
+                If CBool(f(4)) AndAlso IsNumeric(f(5)) Then intLoop = CInt(f(5))
+                Dim intDelay As Integer = 0
+                If CBool(f(6)) AndAlso IsNumeric(f(7)) Then intDelay = CInt(f(7))
+                ApplyRunOptions(f(2), intLoop, CBool(f(3)), False, intDelay, boolPlay)
+                Return True
+            End If
+        Next
+        If boolMacroQueue_Loop And intMQ_Pass < intMQ_Loop And intMQ_Next > 0 Then
+            intMQ_Pass += 1
+            intMQ_Next = 0
+            Return PlayMacroQueueRow(True)
+        End If
+        intMQ_Next = -1
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Loads a macro and plays it with the quick launch / command-line options.
     ''' intLoop: -1 keep the loop setting, 0 loop without end, N loop N times.
     ''' </summary>
@@ -870,6 +906,11 @@ Partial Public Class Main
         End If
         If strArgMacroPath = "" Then
             If boolArgMinimized Then Me.WindowState = FormWindowState.Minimized
+            ' The Macro Queue loads its first row; 'auto start play' plays it.
+            If boolMacroQueue Then
+                intMQ_Next = 0
+                PlayMacroQueueRow(boolMacroQueue_Startup)
+            End If
             Exit Sub
         End If
         If Not IO.File.Exists(strArgMacroPath) Then

@@ -31,7 +31,7 @@ Partial Module Module1
             ' SetValue stores Int32 values such as 363 as DWORD and everything else as the string
             ' from ToString. So False and "False" in this method both end up as the same REG_SZ
             ' text "False".
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Minimize To System Tray", False)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Minimize to System Tray", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Version", My.Application.Info.Version.ToString())
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "On Top Enabled", "False")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "On Top Remove", False)
@@ -43,7 +43,7 @@ Partial Module Module1
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Start Minimized", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Auto Shrink Play", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Auto Shrink Record", False)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Auto Relist On Play", False)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Auto Relist on Play", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Disable Mouse Playback", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Never Write To INI", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Disable Key Duplicates", True)
@@ -54,7 +54,7 @@ Partial Module Module1
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Hide Top Panel", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Hide Bottom Panel", False)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Hide Bottom Bar", False)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Save Size On Exit", False)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Save Size on Exit", False)
 
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Enable Event Logging", True)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Main Window Width", 363)
@@ -63,9 +63,9 @@ Partial Module Module1
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Main Window Y", 1)
             ' These three values are written from the current module fields, not from fixed
             ' defaults. A reset keeps the current record-to-file choice and path.
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record To File", boolRecordtoFile)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record To File Append", boolRecordtoFile_append)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record To File Path", strRecordtoFile_FilePath)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record to File", boolRecordtoFile)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record to File Append", boolRecordtoFile_append)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Record to File Path", strRecordtoFile_FilePath)
             WriteSettings_registrySet("Load Last Saved Macro", False, "")
             WriteSettings_registrySet("Last Saved Macro", "", "")
             WriteSettings_registrySet("Global Background Color", "", "")
@@ -160,7 +160,7 @@ Partial Module Module1
             WriteSettings_registrySet("Sound Fail", "Fail High", "")
             WriteSettings_registrySet("Sound Error", "Error High", "")
 
-            WriteSettings_registrySet("Clear Variables On Playback", "False", "")
+            WriteSettings_registrySet("Clear Variables on Playback", "False", "")
             WriteSettings_registrySet("Enable Variable Saves", "True", "")
             ' This keeps the in-memory flag in line with the value just written, so variable saves
             ' take effect without reloading settings. No other flag in this method is mirrored

@@ -486,7 +486,7 @@ Partial Module Module1
         Settings.txtEventsInfo.Text = intstrEvent_info
         Settings.txtEventsWar.Text = intstrEvent_war
         Settings.txtEventsErr.Text = intstrEvent_err
-        Settings.txtEventsMacro.Text = intstrEvent_err
+        Settings.txtEventsMacro.Text = intstrEvent_macro
         Settings.txtEventsRecording.Text = intstrEvent_record
         Settings.txtEvent_LogEntryLimit.Text = intEventLogEntryLimit
 

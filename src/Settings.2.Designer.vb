@@ -1211,6 +1211,7 @@ Partial Class Settings
         '
         'rtxtOptionsMacro
         '
+        Me.rtxtOptionsMacro.AllowDrop = True
         Me.rtxtOptionsMacro.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.rtxtOptionsMacro.ContextMenuStrip = Me.CMSOptionsMacroRClick
         Me.rtxtOptionsMacro.DetectUrls = False

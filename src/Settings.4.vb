@@ -314,7 +314,7 @@ Partial Public Class Settings
         Else
             strTempShow = strTempShow & "Playback Faster Disabled" & vbNewLine
         End If
-        If boolHotKey_PlaybackUp_Enabled = True Then
+        If boolHotkey_PlaybackDown_Enabled = True Then
             strTempShow = strTempShow & "Playback Slower Enabled: " & cmbHKPlayBackDown.Text.ToString & " + " & lblPlayBackDown_Keys.Text & vbNewLine
         Else
             strTempShow = strTempShow & "Playback Slower Disabled" & vbNewLine

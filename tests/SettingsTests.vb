@@ -98,6 +98,7 @@ Public Class SettingsTests
         Assert.True(frmMain.Text.EndsWith(strVersion))
         Click(F(s, "chkStopPlaybackOnError"))
         Assert.True(G("boolStopPlaybackOnError"))
+        G("boolRelistOnPlay") = True : G("boolSaveSizeonExit") = True : G("boolMinimizeToSystemTrayGlobal") = True : G("boolClearVariablesonPlayback") = True
         'closing the window saves the options (auto save)
         s.Close()
 
@@ -117,6 +118,10 @@ Public Class SettingsTests
         M("LoadActiveSettingResults")
         Assert.False(G("boolHideTopPanel"))
         Assert.False(G("boolStopPlaybackOnError"))
+        'the defaults writer spells every name as the reader does (Mono's registry minds the case)
+        For Each strName As String In {"boolRelistOnPlay", "boolSaveSizeonExit", "boolMinimizeToSystemTrayGlobal", "boolClearVariablesonPlayback"}
+            Assert.False(G(strName), strName)
+        Next
         Assert.False(CType(F(s, "chkHideTopPanel"), CheckBox).Checked)
         My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
     End Sub
@@ -134,6 +139,10 @@ Public Class SettingsTests
         Assert.False(G("boolHotkey_MouseCapture_Enabled"))
         Click(F(s, "chkHotMasterKill"))
         Click(F(s, "chkHotMasterKill"))
+        'the summary's Playback Slower line follows its own flag
+        G("boolHotKey_PlaybackUp_Enabled") = True : G("boolHotkey_PlaybackDown_Enabled") = False
+        Run(s, "TABHotkeysShow")
+        Assert.Contains("Playback Slower Disabled", CType(F(s, "rtxtOptionsHotkeys"), Control).Text)
     End Sub
 
     <Fact>
@@ -143,7 +152,7 @@ Public Class SettingsTests
         Try
             G("fntFont") = New Font(FontFamily.GenericSansSerif, 10)
             G("boolHideBottomPanel") = True : G("boolSaveSizeonExit") = True
-            G("keyHotKey_Play") = Keys.F2 : G("strLocalPort") = "41555"
+            G("keyHotKey_Play") = Keys.F2 : G("strLocalPort") = "41555" : G("intstrEvent_macro") = 777
             Assert.True(M("Save_INI"))
             Assert.Contains("HideBottomPanel=True", File.ReadAllText(strIni))
 
@@ -158,6 +167,7 @@ Public Class SettingsTests
             Dim s As Form = DefaultForm("Settings")
             Assert.True(CType(F(s, "chkHideBottomPanel"), CheckBox).Checked)
             Assert.Equal("F2", CType(F(s, "lblPlayMacro_Keys"), Control).Text)
+            Assert.Equal("777", CType(F(s, "txtEventsMacro"), Control).Text)
 
             'no file: the reader says so and keeps the values
             File.Delete(strIni)
@@ -188,6 +198,14 @@ Public Class SettingsTests
         Assert.Equal(New String() {"1 | 10 | 20 | 50 | Middle Click", "2 | 30 | 40 | 50 | Right Click", "3 | 5 | 6 | 50 | Left Click"}, lst.Items.Cast(Of String).ToArray)
         Assert.False(G("boolMacroSaved"))
         lst.Items.Clear()
+
+        'a .mmmacro file dropped on the box loads into it; the box must take drops
+        Assert.True(rtxt.AllowDrop)
+        Dim strDrop As String = Path.Combine(strDir, "drop.mmmacro")
+        File.WriteAllText(strDrop, "1 | 7 | 8 | 50 | Left Click")
+        Dim dea As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {strDrop}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragDrop", Flags).Invoke(rtxt, New Object() {dea})
+        Assert.Equal("1 | 7 | 8 | 50 | Left Click", rtxt.Text)
     End Sub
 
     <Fact>
@@ -221,6 +239,44 @@ Public Class SettingsTests
             Assert.False(Run(s, "MacroEdit_FindNext", True))
             Assert.False(Run(s, "MacroEdit_Replace"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MacroQueueIsReadBackAtARestartAndPlaysItsRowsWithTheirOptions()
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
+        G("boolDisableAutoSave") = False : G("boolNeverWritetoRegistry") = False
+        M("LoadSettings")
+        Dim strOut As String = Path.Combine(strDir, "out.txt")
+        'rows as btnMQSave_Click writes them: name|on|location|min|loop|loop count|delay|delay ms
+        Dim strRows() As String = {"A|True|{0}|False|True|2|False|0", "B|False|{0}|False|False|1|False|0", "C|True|{0}|False|False|1|True|300",
+            "D|True|{0}|True|False|1|False|0", "E|True|{0}|False|False|1|False|0", "F|True|{0}|False|False|1|False|0", Nothing}
+        For i As Integer = 0 To 5
+            Dim strMacro As String = Path.Combine(strDir, i & ".mmmacro")
+            File.WriteAllText(strMacro, "1 | RUN ACTION | OUTPUT TO FILE | " & strOut & "::APPEND_NEWLINE::" & strRows(i)(0))
+            strRows(i) = String.Format(strRows(i), strMacro)
+        Next
+        G("strMQ_Row") = strRows : G("intMQ_Row") = 6
+        G("boolMacroQueue") = True : G("boolMacroQueue_Startup") = False : G("boolMacroQueue_Loop") = True : G("intMQ_Loop") = 1
+        Assert.True(M("WriteSettings_registrySetValue"))
+        G("boolMacroQueue") = False : G("strMQ_Row") = Nothing
+        M("LoadSettings")
+
+        'at the start, without 'auto start play' the first row's macro is loaded, not played
+        Dim frmMain As Form = DefaultForm("Main")
+        frmMain.CreateControl()
+        Dim bw As ComponentModel.BackgroundWorker = F(frmMain, "BWRun")
+        Dim args As New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)
+        Run(frmMain, "BWArgs_RunWorkerCompleted", frmMain, args)
+        Assert.Equal(File.ReadAllText(Path.Combine(strDir, "0.mmmacro")), CType(F(frmMain, "lstClick_Left"), ListBox).Items(0))
+        Assert.False(bw.IsBusy Or File.Exists(strOut))
+        'with it the enabled rows play in order (A twice), the free version's first five, then the queue once again
+        G("boolMacroQueue_Startup") = True
+        Run(frmMain, "BWArgs_RunWorkerCompleted", frmMain, args)
+        Dim strWant As String = String.Concat(Enumerable.Repeat("A" & vbLf & "A" & vbLf & "C" & vbLf & "D" & vbLf & "E" & vbLf, 2))
+        Dim strRead As Func(Of String) = Function() If(File.Exists(strOut), File.ReadAllText(strOut).Replace(vbCr, "").TrimStart(ChrW(&HFEFF)), "")
+        WaitFor(Function() strRead().Length >= strWant.Length And Not bw.IsBusy)
+        Assert.Equal(strWant, strRead())
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
     End Sub
 
     <Fact>
