@@ -183,7 +183,7 @@ Partial Public Class EditAddConditional
                 strOperators = {"SOURCE ADDRESS", "DESTINATION ADDRESS", "PACKET CONTAINS STRING", "PACKET TYPE TCP", "PACKET TYPE UDP", "PACKET TYPE ICMP",
                     "PACKET COUNT TCP", "PACKET COUNT UDP", "PACKET COUNT ICMP", "PACKET COUNT TOTAL", "PACKET SOURCE PORT NUMBER", "PACKET DEST PORT NUMBER"}
             Case "RECEIVE UDP PACKET STRING"
-                strOperators = {"STRING FOUND", "STRING FOUND -L"}
+                strOperators = {"STRING FOUND"}
             Case "TCP PORT OPEN"
                 strOperators = {"IS OPEN"}
             Case "STRING VARIABLE"
@@ -193,8 +193,10 @@ Partial Public Class EditAddConditional
                     "=", "!=", "<", "<=", ">", ">=", "+", "-", "*", "/", "^", "%"}
             Case "DETECT IMAGE"
                 strOperators = {"IMAGE FOUND", "IMAGE NOT FOUND"}
-            Case "PIXEL COLOR", "PIXEL RANGE"
+            Case "PIXEL COLOR"
                 strOperators = {"IS THE SAME", "IS NOT THE SAME", "CHANGES"}
+            Case "PIXEL RANGE"
+                strOperators = {"CHANGES"}
             Case "PIXEL VARIABLE"
                 strOperators = {"MATCHES"}
             Case "CLIPBOARD"

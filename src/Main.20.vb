@@ -327,7 +327,7 @@ Partial Public Class Main
         pntLastMouseXY = p
         intMouseX = p.X
         intMouseY = p.Y
-        lblMouseXY.Text = "X: " & p.X & " Y: " & p.Y
+        lblMouseXY.Text = p.ToString
     End Sub
 
     ''' <summary>

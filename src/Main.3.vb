@@ -1653,14 +1653,14 @@ Partial Public Class Main
                             End If
                         End If
                         If boolOperation_GreaterThan = True Then
-                            If myFileSize < strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFileSize & " < " & strResult & "|evt|2", "macro")
+                            If Not myFileSize > strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFileSize & " not > " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_LessThan = True Then
-                            If myFileSize > strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFileSize & " > " & strResult & "|evt|2", "macro")
+                            If Not myFileSize < strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFileSize & " not < " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
@@ -1748,14 +1748,14 @@ Partial Public Class Main
                             End If
                         End If
                         If boolOperation_GreaterThan = True Then
-                            If Not myFolderSize < strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFolderSize & " !< " & strResult & "|evt|2", "macro")
+                            If Not myFolderSize > strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFolderSize & " !> " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_LessThan = True Then
-                            If Not myFolderSize > strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFolderSize & " !> " & strResult & "|evt|2", "macro")
+                            If Not myFolderSize < strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFolderSize & " !< " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
@@ -1845,14 +1845,14 @@ Partial Public Class Main
                             End If
                         End If
                         If boolOperation_GreaterThan = True Then
-                            If Not myFolderFilecount < strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFolderFilecount & " !< " & strResult & "|evt|2", "macro")
+                            If Not myFolderFilecount > strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFolderFilecount & " !> " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_LessThan = True Then
-                            If Not myFolderFilecount > strResult Then
-                                EventArrayAdd("43|evt|Macro condition - " & myFolderFilecount & " !> " & strResult & "|evt|2", "macro")
+                            If Not myFolderFilecount < strResult Then
+                                EventArrayAdd("43|evt|Macro condition - " & myFolderFilecount & " !< " & strResult & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
@@ -2383,7 +2383,7 @@ Partial Public Class Main
                 ' ---- Run packet string
                 '-------------------------------------------------------------
                 If boolReceivePacketString = True Then
-                    ' Only STRING FOUND is evaluated; with any other operation the condition stays
+                    ' Only STRING FOUND is evaluated; with any other operation the IF result stays
                     ' false.
                     If boolConditionOCR_String_found = True Then
                         If ReceivePacketString(True, False, strPacketString) = True Then boolConditionTrue = True
@@ -2399,7 +2399,7 @@ Partial Public Class Main
                     If boolOperation_True = True Then boolOperation_ImageFound = True
                     If boolOperation_False = True Then boolOperation_ImageFound = False
                     ' The result is assigned in both directions, so this block alone decides the
-                    ' outcome of the pass.
+                    ' outcome of the pass (IF NOT reverses it below).
                     Dim boolImageFound As Boolean = Condition_Run_ImageDetection(strImageLoation, True)
                     If boolOperation_ImageFound = True Then  'If exists = true
                         If boolImageFound = True Then   'Exist - image was found - true
@@ -2601,6 +2601,17 @@ Partial Public Class Main
                         End If
                     Catch ex As Exception
                     End Try
+                End If
+                '-------------------------------------------------------------
+                ' ---- IF NOT for the blocks that test the IF form only
+                '-------------------------------------------------------------
+                ' The variable, TCP port, packet string, image, pixel and clipboard blocks set the
+                ' result of IF; under IF NOT it is reversed here unless the line had an error.
+                If boolConditionIFNot = True And boolRunErrors = False Then
+                    If boolCondition_CP_Var_Boolean Or boolCondition_CP_Var_String Or boolCondition_CP_Var_Integer Or boolCondition_CP_Var_Decimal Or boolCondition_portscan _
+                        Or boolReceivePacketString Or boolCondition_ImageDetection Or boolCondition_PixelColor Or boolCondition_PixelRange Or boolCondition_Clipboard Then
+                        boolConditionTrue = Not boolConditionTrue
+                    End If
                 End If
                 '-------------------------------------------------------------
                 ' ---- windowtitle

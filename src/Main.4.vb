@@ -896,7 +896,7 @@ Partial Public Class Main
                         If strSplit.Count > 1 Then
                             strValue = strSplit(0).Trim
 
-                            For Each strSubValue As String In strSplit
+                            For Each strSubValue As String In strSplit.Skip(1)
                                 Dim strSubValueUpper As String = strSubValue.ToUpper
                                 Select Case strSubValueUpper
                                     Case "NOOVERWRITE"
@@ -1479,7 +1479,7 @@ Partial Public Class Main
                             Thread.Sleep(999)
                         Next
                     Else
-                        Thread.Sleep(CInt(strValue))
+                        Thread.Sleep(CInt(strValue * 1000))
                     End If
 
                 Case "WAIT MINUTES"

@@ -293,4 +293,18 @@ Public Class EditorTests
         Next
         G("boolElse") = False
     End Sub
+
+    'RECEIVE UDP PACKET STRING and PIXEL RANGE offer only the operators the engine evaluates for them.
+    <Fact>
+    Public Sub OperatorsAreThoseTheEngineEvaluates()
+        For Each obj As String In {"RECEIVE UDP PACKET STRING", "PIXEL RANGE"}
+            Dim ed As EditAddConditional = NewEditor()
+            Using Answer(AddressOf Dismiss) 'the value's prompt or area picker
+                Pick(ed, "cmb_2", obj)
+            End Using
+            Dim ops As String() = CType(Ctl(ed, "cmb_3"), ComboBox).Items.Cast(Of String).ToArray
+            Assert.Equal(If(obj = "PIXEL RANGE", {"CHANGES"}, {"STRING FOUND"}), ops)
+            ed.Close()
+        Next
+    End Sub
 End Class

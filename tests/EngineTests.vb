@@ -155,6 +155,75 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub MousePositionConditionsReadTheLivePosition()
+        Dim errs = Play("620 | 640 | 0 | MOUSE MOVEMENT",
+                        "RUN ACTION | WAIT MILLISECONDS | 300",
+                        "IF | MOUSE POSITION EQUALS | {X=620,Y=640} | IS | " & Out("equals"),
+                        "IF | MOUSE POSITION EQUALS | {X=621,Y=640} | IS | " & Out("wrong equals"),
+                        "IF | MOUSE POSITION NEAR | {X=630,Y=650} | IS | " & Out("near"),
+                        "IF | MOUSE POSITION NEAR | {X=800,Y=800} | IS | " & Out("wrong near"))
+        Assert.Empty(errs)
+        Assert.Equal("equals,near", Written())
+    End Sub
+
+    <Fact>
+    Public Sub IfNotHoldsExactlyWhenIfDoesNot()
+        Dim strSub As String = Path.Combine(strDir, "sub"), strIn As String = Path.Combine(strDir, "sub", "in.txt")
+        Directory.CreateDirectory(strSub)
+        File.WriteAllText(strIn, "0123456789")
+        Dim strImage As String = Path.Combine(strDir, "find.png")
+        Using bmp As New Bitmap(2, 1)
+            bmp.SetPixel(0, 0, Color.FromArgb(18, 171, 52))
+            bmp.SetPixel(1, 0, Color.FromArgb(254, 1, 205))
+            bmp.Save(strImage)
+        End Using
+        Dim lsn As New TcpListener(IPAddress.Loopback, 0)
+        lsn.Start()
+        Dim intPort As Integer = CType(lsn.LocalEndpoint, IPEndPoint).Port
+        lsn.Stop()
+        Try
+            Dim errs = Play("RUN ACTION | DEFINE STRING VARIABLE | %nots%::Hello",
+                            "RUN ACTION | DEFINE INTEGER VARIABLE | %noti%::5",
+                            "RUN ACTION | DEFINE DECIMAL VARIABLE | %notd%::1.5",
+                            "RUN ACTION | DEFINE BOOLEAN VARIABLE | %notb%::True",
+                            "RUN ACTION | COPY TO CLIPBOARD | copied text",
+                            "RUN ACTION | WAIT MILLISECONDS | 300",
+                            "IF NOT | STRING VARIABLE | %nots% | IS | Hello | " & Out("wrong string"),
+                            "IF NOT | STRING VARIABLE | %nots% | IS | Bye | " & Out("string"),
+                            "IF NOT | INTEGER VARIABLE | %noti% | > | 5 | " & Out("integer"),
+                            "IF NOT | DECIMAL VARIABLE | %notd% | < | 1.5 | " & Out("decimal"),
+                            "IF NOT | BOOLEAN VARIABLE | %notb% | IS FALSE | " & Out("boolean"),
+                            "IF NOT | CLIPBOARD | 0 | TEXT IS | other text | " & Out("clipboard"),
+                            "IF NOT | TCP PORT OPEN | 127.0.0.1::" & intPort & "::500 | IS OPEN | " & Out("port"),
+                            "IF NOT | RECEIVE UDP PACKET STRING | ANY::" & intPort & "::hello::300 | STRING FOUND | hello | " & Out("udp"),
+                            "IF NOT | PIXEL COLOR | Color [R>255]::At Location [X:0 Y:0] | IS THE SAME | " & Out("pixel"),
+                            "IF NOT | PIXEL RANGE | At Location [X:0 Y:0]::Size [W:4 H:4] | CHANGES::1::300 | " & Out("range"),
+                            "IF NOT | DETECT IMAGE | " & strImage & " | IMAGE FOUND | " & Out("image"),
+                            "IF NOT | FILE SIZE | " & strIn & " | GREATER THAN | 10 | " & Out("size >"),
+                            "IF NOT | FILE SIZE | " & strIn & " | LESS THAN | 10 | " & Out("size <"),
+                            "IF NOT | FOLDER SIZE | " & strSub & " | GREATER THAN | 9 | " & Out("wrong folder size >"),
+                            "IF NOT | FOLDER SIZE | " & strSub & " | LESS THAN | 11 | " & Out("wrong folder size <"),
+                            "IF NOT | FOLDER FILE COUNT | " & strSub & " | GREATER THAN | 0 | " & Out("wrong count >"),
+                            "IF NOT | FOLDER FILE COUNT | " & strSub & " | LESS THAN | 2 | " & Out("wrong count <"))
+            Assert.Empty(errs)
+            Assert.Equal("string,integer,decimal,boolean,clipboard,port,udp,pixel,range,image,size >,size <", Written())
+        Finally
+            frmMain.ClearAllArrays("customvariables")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WaitSecondsAndFileCreateWithOnlyOptions()
+        Dim strNew As String = Path.Combine(strDir, "new.txt")
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Dim errs = Play("RUN ACTION | WAIT SECONDS | 1.5",
+                        "RUN ACTION | FILE CREATE | " & strNew & "::NOOVERWRITE")
+        Assert.Empty(errs)
+        Assert.InRange(sw.ElapsedMilliseconds, 1500, 15000)
+        Assert.Equal("", File.ReadAllText(strNew))
+    End Sub
+
+    <Fact>
     Public Sub FileActionsCopyMoveAndDelete()
         Dim strIn As String = Path.Combine(strDir, "in.txt")
         File.WriteAllText(strIn, "content")
