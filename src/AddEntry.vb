@@ -416,6 +416,10 @@ Public Class AddEntry
             ElseIf txtAction.Text = "Mouse Movement" Then
                 strAction = txtAction.Text
                 strEntry = Main.lstClick_Left.Items.Count + 1 & " | " & intX & " | " & intY & " | " & intTime & " | " & strAction
+            ElseIf {"Right Click Down", "Right Click Release", "Middle Click Down", "Middle Click Release", "Mouse Wheel Scroll UP", "Mouse Wheel Scroll Down"}.Contains(txtAction.Text) Then
+                ' The other mouse actions that the list's Mass Change menu writes.
+                strAction = txtAction.Text
+                strEntry = Main.lstClick_Left.Items.Count + 1 & " | " & intX & " | " & intY & " | " & intTime & " | " & strAction
             ElseIf txtAction.Text = "SPACE" Then
                 strAction = txtAction.Text
                 strEntry = Main.lstClick_Left.Items.Count + 1 & " | " & intX & " | " & intY & " | " & intTime & " | " & "Keypress " & strAction

@@ -3,10 +3,6 @@ Public Class DialogHelp
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
         ' Overrides the designer's Cancel result.
         DialogResult = DialogResult.OK
-        ' When launched only to show help, disposing Main ends the program.
-        If boolArgHelp = True Then
-            Main.Dispose()
-        End If
 
         Me.Close()
     End Sub

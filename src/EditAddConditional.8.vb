@@ -18,9 +18,9 @@ Partial Public Class EditAddConditional
 #Region "Statement"
     ''' <summary>
     ''' Takes the statement shown in the preview (rebuilt first while the preview timer runs) and
-    ''' checks each part, the main one and the ELSE one: a known condition, enough fields for it
-    ''' and no empty field. A complete statement goes to strEditAddEntry_edit; an incomplete one is
-    ''' refused with a message.
+    ''' checks each part, the main one and the ELSE one: a known condition, enough fields for it,
+    ''' no empty field and no action without its value. A complete statement goes to
+    ''' strEditAddEntry_edit; an incomplete one is refused with a message.
     ''' </summary>
     Private Function doOk() As Boolean
         If TimerConditionalText.Enabled Then TimerConditionalText_Tick(Me, EventArgs.Empty)
@@ -32,8 +32,17 @@ Partial Public Class EditAddConditional
             strProblem = "Select a condition, an object, an operator and an action first."
         Else
             Dim arrParts() As String = Split(strStatement, strDelim & "ELSE" & strDelim)
-            For Each strPart As String In arrParts
-                strProblem = CheckStatementPart(strPart)
+            ' The actions that cmb_4_SelectedIndexChanged gives no value; a part that ends with any
+            ' other action (its value box hidden, e.g. by a later object choice) lacks its value.
+            Dim strNoValue() As String = {"CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
+                "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"}
+            Dim strActions() As String = {str4text, str4Etext}
+            For i As Integer = 0 To arrParts.Length - 1
+                strProblem = CheckStatementPart(arrParts(i))
+                Dim strAction As String = strActions(Math.Min(i, 1))
+                If strProblem = "" And Not strNoValue.Contains(strAction) And Split(arrParts(i), strDelim).Last.Trim = strAction Then
+                    strProblem = "The action " & strAction & " needs a value."
+                End If
                 If strProblem <> "" Then Exit For
             Next
         End If

@@ -853,6 +853,9 @@ Partial Public Class Main
     Private Sub BWArgs_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BWArgs.RunWorkerCompleted
         If boolArgHelp Then
             DialogHelp.ShowDialog()
+            ' Launched only to show help: closing it ends the program. Main is disposed here, in the
+            ' program's loop; disposed inside the dialog's loop (Mono) it posts no quit and the program stays.
+            Me.Dispose()
             Exit Sub
         End If
         If boolArgRegistry Then

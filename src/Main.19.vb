@@ -540,6 +540,7 @@ Partial Public Class Main
         Module1.boolFromSettings = False
         AddEntry.btnAdd.Text = "Add"
         AddEntry.ShowDialog()
+        ReNumber()
         boolMacroSaved = False
     End Sub
 

@@ -287,6 +287,23 @@ Partial Public Class Main
         boolMinimizeToSystemTrayGlobal = MinimiseToTrayToolStripMenuItem.Checked
     End Sub
 
+    ' 'Minimize to tray': a minimised window is restored, then hidden once it is active again (under X
+    ' a window hidden while minimised stays in the task bar); the tray icon's Open brings it back.
+    Private boolToTray As Boolean
+    Private Sub Main_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+        If boolMinimizeToSystemTrayGlobal = True And Me.WindowState = FormWindowState.Minimized Then
+            boolToTray = True
+            Me.WindowState = FormWindowState.Normal
+        End If
+    End Sub
+
+    Private Sub Main_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If boolToTray = True Then
+            boolToTray = False
+            Me.Hide()
+        End If
+    End Sub
+
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
         Me.Show()
         If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal

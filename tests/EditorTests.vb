@@ -268,14 +268,21 @@ Public Class EditorTests
     End Sub
 
     'An incomplete statement is refused with a message and leaves strEditAddEntry_edit alone:
-    'nothing chosen, an IF without its action, and an ELSE part without its action.
+    'nothing chosen, an IF without its action, an ELSE part without its action, and an action without
+    'its value.
     <Fact>
     Public Sub IncompleteStatementIsRefusedWithMessage()
-        For Each stage As Integer In {0, 1, 2}
+        For Each stage As Integer In {0, 1, 2, 3}
             Dim ed As EditAddConditional = NewEditor()
             If stage > 0 Then
                 Pick(ed, "cmb_2", "LAST CONDITION")
                 Pick(ed, "cmb_3", "TRUE")
+            End If
+            If stage = 3 Then 'a later object choice hides the value box; the action stays
+                Pick(ed, "cmb_4", "WAIT MILLISECONDS")
+                SetText(ed, "txtcmb4Value", "1234")
+                Pick(ed, "cmb_2", "TIME")
+                Pick(ed, "cmb_3", "IS")
             End If
             If stage = 2 Then
                 Pick(ed, "cmb_4", "STOP")

@@ -7,7 +7,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' The main window's jobs: the playback loop (BWRun), macro files, list editing, relist, the
-''' command-line switches, recording on this host and the update check.
+''' command-line switches, the status bar and tray at start, recording on this host and the update check.
 ''' Main's controls and Module1 are Friend in the program, so the tests reach them by name.
 ''' </summary>
 Public Class MainWindowTests
@@ -26,6 +26,23 @@ Public Class MainWindowTests
         Dim t As Type = If(TypeOf o Is Type, CType(o, Type), o.GetType)
         t.GetField(strName, BF).SetValue(If(TypeOf o Is Type, Nothing, o), value)
     End Sub
+
+    ' The program's forms call one another through their default instances (one per thread).
+    Private Shared Function DefaultMain() As Main
+        Return CType(Member(Member(GetType(Main).Assembly.GetType("MiniMouseMacro.My.MyProject"), "Forms"), "Main"), Main)
+    End Function
+
+    ' Runs act on each shown form of type T from a timer, which also ticks inside a modal loop.
+    Private Shared Function OnShown(Of T As Form)(act As Action(Of T)) As Windows.Forms.Timer
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As T In Application.OpenForms.OfType(Of T).ToList
+                                     If f.Visible Then act(f)
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return tmr
+    End Function
 
     Private Shared Function Lst(m As Main) As ListBox
         Return CType(Member(m, "lstClick_Left"), ListBox)
@@ -207,7 +224,70 @@ Public Class MainWindowTests
             Assert.Equal(-1, m.intArgLoop)
             Assert.True(CBool(Member(tModule, "boolArgHelp")))
         End Using
+        ' /? at start shows the help; its OK ends the program's message loop (or a guard, if it hangs).
+        Dim ctx As New ApplicationContext(DefaultMain())
+        Dim boolHung As Boolean = False
+        Using tmr = OnShown(Of DialogHelp)(Sub(f) CType(Member(f, "OK_Button"), Button).PerformClick()),
+              guard As New Windows.Forms.Timer With {.Interval = 20000}
+            AddHandler guard.Tick, Sub()
+                                       boolHung = True
+                                       ctx.MainForm = Nothing
+                                       ctx.ExitThread()
+                                   End Sub
+            guard.Start()
+            Application.Run(ctx)
+        End Using
+        Assert.False(boolHung, "the program went on after its help")
         SetMember(tModule, "boolArgHelp", boolOld)
+    End Sub
+
+    <Fact>
+    Public Sub HandEditKeepsMouseActionsAndAddEntryRenumbers()
+        Using m As Main = DefaultMain(), tmr = OnShown(Of AddEntry)(Sub(f)
+                                                                      CType(Member(f, "btnAdd"), Button).PerformClick()
+                                                                      f.Close()
+                                                                  End Sub)
+            Dim l As ListBox = Lst(m)
+            l.Items.Clear()
+            l.Items.AddRange({"1 | 1 | 1 | 5 | Right Click Down", "2 | 2 | 2 | 5 | Mouse Wheel Scroll UP"})
+            For i As Integer = 0 To 1
+                l.ClearSelected()
+                l.SelectedIndex = i
+                Key(m, Keys.Enter)                   ' Manual: AddEntry's Edit
+            Next
+            Assert.Equal({"1 | 1 | 1 | 5 | Right Click Down", "2 | 2 | 2 | 5 | Mouse Wheel Scroll UP"}, l.Items.Cast(Of String).ToArray)
+            l.SelectedIndex = 0                      ' Add Entry: the new line goes in before the selection
+            m.GetType().GetMethod("AddEntryToolStripMenuItem_Click", BF).Invoke(m, {m, EventArgs.Empty})
+            Assert.Equal({"1 | 2 | 2 | 5 | Mouse Wheel Scroll UP", "2 | 1 | 1 | 5 | Right Click Down", "3 | 2 | 2 | 5 | Mouse Wheel Scroll UP"}, l.Items.Cast(Of String).ToArray)
+        End Using
+    End Sub
+
+    ' Load starts the status bar as idle playback leaves it. 'Start minimised' with 'Minimize to tray'
+    ' restores the window and hides it once active (raised here: Xvfb has no window manager); the
+    ' tray menu's Open brings it back.
+    <Fact>
+    Public Sub LoadStartsTheStatusBarIdleAndMinimiseToTrayHidesTheWindow()
+        Const strKey As String = "HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro"
+        tModule.GetMethod("LoadSettings").Invoke(Nothing, Nothing)
+        My.Computer.Registry.SetValue(strKey, "Start Minimized", True)
+        My.Computer.Registry.SetValue(strKey, "Minimize to System Tray", True)
+        Try
+            Using m As New Main
+                m.Show()
+                For Each strLabel As String In {"lblClickTime", "lblPerc", "lblConditionProgress"}
+                    Assert.Equal("", CType(Member(m, strLabel), ToolStripItem).Text)
+                Next
+                GetType(Form).GetMethod("OnActivated", BF).Invoke(m, {EventArgs.Empty})
+                Assert.False(m.Visible)
+                CType(Member(m, "OpenToolStripMenuItem"), ToolStripItem).PerformClick()
+                Assert.True(m.Visible)
+                WaitIdle(m, "BWArgs", 10)
+            End Using
+        Finally
+            My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Cybetor\MiniMouseMacroPro", False)
+            SetMember(tModule, "boolStartMinimized", False)
+            SetMember(tModule, "boolMinimizeToSystemTrayGlobal", False)
+        End Try
     End Sub
 
     <Fact>
