@@ -32,15 +32,13 @@ Partial Public Class EditAddConditional
             strProblem = "Select a condition, an object, an operator and an action first."
         Else
             Dim arrParts() As String = Split(strStatement, strDelim & "ELSE" & strDelim)
-            ' The actions that cmb_4_SelectedIndexChanged gives no value; a part that ends with any
-            ' other action (its value box hidden, e.g. by a later object choice) lacks its value.
-            Dim strNoValue() As String = {"CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
-                "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"}
+            ' A part that ends with an action that takes a value (its value box hidden, e.g. by a
+            ' later object choice) lacks its value.
             Dim strActions() As String = {str4text, str4Etext}
             For i As Integer = 0 To arrParts.Length - 1
                 strProblem = CheckStatementPart(arrParts(i))
                 Dim strAction As String = strActions(Math.Min(i, 1))
-                If strProblem = "" And Not strNoValue.Contains(strAction) And Split(arrParts(i), strDelim).Last.Trim = strAction Then
+                If strProblem = "" And Not strNoValueActions.Contains(strAction) And Split(arrParts(i), strDelim).Last.Trim = strAction Then
                     strProblem = "The action " & strAction & " needs a value."
                 End If
                 If strProblem <> "" Then Exit For
@@ -316,6 +314,10 @@ Partial Public Class EditAddConditional
 #End Region
 
 #Region "Step 4 - action"
+    ' The actions that take no value: no value box is shown for them, and doOk asks none.
+    Private ReadOnly strNoValueActions() As String = {"CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
+        "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"}
+
     ''' <summary>
     ''' Stores the action and builds its value: a plain value box, a process list, or the dialog
     ''' that writes the value the engine expects for this action. Actions that take no value show
@@ -343,9 +345,8 @@ Partial Public Class EditAddConditional
         TimerConditionalText.Start()
 
         Try
-            Select Case strAction
-                Case "", "CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
-                     "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"
+            Select Case If(strNoValueActions.Contains(strAction), "", strAction)
+                Case ""
                     'no value
 
                 Case "WAIT HOURS", "WAIT MILLISECONDS", "WAIT MINUTES", "WAIT SECONDS", "GOTO MACRO LINE"
