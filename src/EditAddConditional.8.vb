@@ -18,9 +18,9 @@ Partial Public Class EditAddConditional
 #Region "Statement"
     ''' <summary>
     ''' Takes the statement shown in the preview (rebuilt first while the preview timer runs) and
-    ''' checks each part, the main one and the ELSE one: a known condition, enough fields for it
-    ''' and no empty field. A complete statement goes to strEditAddEntry_edit; an incomplete one is
-    ''' refused with a message.
+    ''' checks each part, the main one and the ELSE one: a known condition, enough fields for it,
+    ''' no empty field and no action without its value. A complete statement goes to
+    ''' strEditAddEntry_edit; an incomplete one is refused with a message.
     ''' </summary>
     Private Function doOk() As Boolean
         If TimerConditionalText.Enabled Then TimerConditionalText_Tick(Me, EventArgs.Empty)
@@ -32,8 +32,15 @@ Partial Public Class EditAddConditional
             strProblem = "Select a condition, an object, an operator and an action first."
         Else
             Dim arrParts() As String = Split(strStatement, strDelim & "ELSE" & strDelim)
-            For Each strPart As String In arrParts
-                strProblem = CheckStatementPart(strPart)
+            ' A part that ends with an action that takes a value (its value box hidden, e.g. by a
+            ' later object choice) lacks its value.
+            Dim strActions() As String = {str4text, str4Etext}
+            For i As Integer = 0 To arrParts.Length - 1
+                strProblem = CheckStatementPart(arrParts(i))
+                Dim strAction As String = strActions(Math.Min(i, 1))
+                If strProblem = "" And Not strNoValueActions.Contains(strAction) And Split(arrParts(i), strDelim).Last.Trim = strAction Then
+                    strProblem = "The action " & strAction & " needs a value."
+                End If
                 If strProblem <> "" Then Exit For
             Next
         End If
@@ -309,6 +316,10 @@ Partial Public Class EditAddConditional
 #End Region
 
 #Region "Step 4 - action"
+    ' The actions that take no value: no value box is shown for them, and doOk asks none.
+    Private ReadOnly strNoValueActions() As String = {"CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
+        "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"}
+
     ''' <summary>
     ''' Stores the action and builds its value: a plain value box, a process list, or the dialog
     ''' that writes the value the engine expects for this action. Actions that take no value show
@@ -336,9 +347,8 @@ Partial Public Class EditAddConditional
         TimerConditionalText.Start()
 
         Try
-            Select Case strAction
-                Case "", "CONTINUE", "STOP", "PAUSE", "CLEAR", "EXIT", "EXIT FOR", "NEXT FOR", "THEN", "THEN - ELSE", "RUN", "DO",
-                     "RESTART COMPUTER", "SHUTDOWN COMPUTER", "LOG OFF COMPUTER", "PASTE FROM CLIPBOARD"
+            Select Case If(strNoValueActions.Contains(strAction), "", strAction)
+                Case ""
                     'no value
 
                 Case "WAIT HOURS", "WAIT MILLISECONDS", "WAIT MINUTES", "WAIT SECONDS", "GOTO MACRO LINE"
