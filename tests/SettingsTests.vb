@@ -276,6 +276,7 @@ Public Class SettingsTests
         Dim strRead As Func(Of String) = Function() If(File.Exists(strOut), File.ReadAllText(strOut).Replace(vbCr, "").TrimStart(ChrW(&HFEFF)), "")
         WaitFor(Function() strRead().Length >= strWant.Length And Not bw.IsBusy)
         Assert.Equal(strWant, strRead())
+        G("boolMacroQueue") = False
         My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
     End Sub
 
