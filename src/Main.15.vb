@@ -758,11 +758,12 @@ Partial Public Class Main
             Dim strRoot As String = ""
             Dim intFirst As Integer = 0
             Dim intLast As Integer = -1
-            Dim strArgument As String = Condition_PathOnDisk(Condition_ConvertVariables(If(strOperation, ""), "").Trim)
+            Dim strArgument As String = Condition_ConvertVariables(If(strOperation, ""), "").Trim
             Dim strError As String = ""
 
             Select Case If(strObject, "").Trim.ToUpper
                 Case "EACH"
+                    strArgument = Condition_PathOnDisk(strArgument)
                     Select Case If(strCondition, "").Trim.ToUpper
                         Case "LINE IN"
                             strKind = "LINE"

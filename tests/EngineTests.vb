@@ -110,6 +110,16 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub ForILoopsOverItsRangeUntilExitFor()
+        Dim errs = Play("FOR | I | = | 1 TO 5 | DO",
+                        "RUN ACTION | " & Out("i=%I%"),
+                        "IF | INTEGER VARIABLE | %I% | = | 3 | EXIT FOR",
+                        "RUN ACTION | NEXT FOR")
+        Assert.Empty(errs)
+        Assert.Equal("i=1,i=2,i=3", Written())
+    End Sub
+
+    <Fact>
     Public Sub FileConditionsTestPathSizeAndHash()
         Dim strIn As String = Path.Combine(strDir, "in.txt")
         File.WriteAllText(strIn, "0123456789")
