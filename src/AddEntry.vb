@@ -237,7 +237,13 @@ Public Class AddEntry
                 boolShiftDown = True
                 KeyboardPreCatch(True, True)
                 ' ==================== CAPS TURNED ON? ==================== 
-            ElseIf Control.IsKeyLocked(Keys.CapsLock) Then
+            ElseIf Control.IsKeyLocked(Keys.CapsLock) AndAlso Control.ModifierKeys = Keys.None Then
+                boolCtrlAltDown = False
+                boolCtrlDown = False
+                boolAltDown = False
+                boolShiftDown = False
+                boolCtrlShiftDown = False
+                boolCtrlAltShiftDown = False
                 KeyboardPreCatch(False, True)
                 ' ==================== ONE KEY DOWN ==================== 
             ElseIf Control.ModifierKeys = Keys.RWin Then
@@ -384,13 +390,25 @@ Public Class AddEntry
             Return False
         End If
         ' IsNumeric accepts decimals, so "12.7" converts to 13. Numeric text outside the Integer
-        ' range passes the check and then throws on this line.
-        Dim intX As Integer = CType(txtX.Text, Integer)
+        ' range passes the check and is rejected here.
+        Dim intX As Integer
+        Try
+            intX = CType(txtX.Text, Integer)
+        Catch ex As OverflowException
+            strCalcEntERR = "X pos entry is invalid"
+            Return False
+        End Try
         If Not IsNumeric(txtY.Text) Then
             strCalcEntERR = "Y pos entry is invalid"
             Return False
         End If
-        Dim intY As Integer = CType(txtY.Text, Integer)
+        Dim intY As Integer
+        Try
+            intY = CType(txtY.Text, Integer)
+        Catch ex As OverflowException
+            strCalcEntERR = "Y pos entry is invalid"
+            Return False
+        End Try
         ' The NumericUpDown range is 1 to 9999999, which always fits in Int32.
         Dim intTime As Integer = Convert.ToInt32(NumericTimeMS.Value)
         
