@@ -28,6 +28,7 @@ Public Class DialogColorPicker
 
             Dim oColor1 As Color
             oColor1 = bmp.GetPixel(0, 0)
+            bmp.Dispose()
 
             Dim Rgbstr As String
 
@@ -71,13 +72,13 @@ Public Class DialogColorPicker
                                                   "  Less than (<)  'Color [R<200, G<200, B<200]'" & vbNewLine &
                                                   "  Combination  'Color [R>200, G=200, B<200]'" & vbNewLine,
                                                   "Custom Color", Label1.Text)
+        If strSetPixelColor = "" Then Exit Sub
         Try
             ' Locking first stops the next timer tick from overwriting the typed value.
             If Not chkColorLock.CheckState = CheckState.Checked Then
                 chkColorLock.Checked = True
             End If
-            ' The typed text is kept even if parsing fails; an empty Cancel result makes Remove
-            ' throw.
+            ' The typed text is kept even if parsing fails; a Cancel returns before this point.
             Label1.Text = strSetPixelColor
 
             Dim bmp As New Bitmap(1, 1)
@@ -86,6 +87,7 @@ Public Class DialogColorPicker
             End Using
             Dim oColor1 As Color
             oColor1 = bmp.GetPixel(0, 0)
+            bmp.Dispose()
 
             Dim ColorAlpha As Integer = 255
             Dim ColorR, ColorG, ColorB As Integer
@@ -137,6 +139,7 @@ Public Class DialogColorPicker
             Dim strSetPixelColor As String = InputBox("Please change HEX values: " & vbNewLine & vbNewLine &
                                                       "HEX [XXXXXX]",
                                                       "Custom Color", Label2.Text)
+            If strSetPixelColor = "" Then Exit Sub
 
             If Not chkColorLock.CheckState = CheckState.Checked Then
                 chkColorLock.Checked = True
@@ -156,13 +159,11 @@ Public Class DialogColorPicker
     End Sub
 
     Public Function ConvertToRbg(HexColor As String) As Color
-        MsgBox(HexColor)
         HexColor = Replace(HexColor, "#", "")
         ' Each pair is read as hex, e.g. 1E90FF gives R=30, G=144, B=255.
         Dim R As String = Val("&H" & Mid$(HexColor, 1, 2))
         Dim G As String = Val("&H" & Mid$(HexColor, 3, 2))
         Dim B As String = Val("&H" & Mid$(HexColor, 5, 2))
-        MsgBox(R & " " & G & " " & B)
         Return Color.FromArgb("255", R, G, B)
     End Function
 
@@ -176,7 +177,7 @@ Public Class DialogColorPicker
 
         Dim strSetPixelLoc As String = InputBox("Please change location X: & Y: values: ",
                                     "Custom Location", lblXY.Text)
-        lblXY.Text = strSetPixelLoc
+        If strSetPixelLoc <> "" Then lblXY.Text = strSetPixelLoc
     End Sub
 
     Private Sub ColorChartToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ColorChartToolStripMenuItem.Click
