@@ -74,7 +74,7 @@ Public Class DialogEmailSend
                 writer.WriteLine("SUBJECT=" + strSubject)
                 writer.WriteLine("HTML=" & boolHtml)
                 ' BODY is written last, so a body with line breaks runs on to the end of the file.
-                writer.WriteLine("BODY=" + strBody)
+                writer.WriteLine("BODY=" + strBody.Replace("'\n'", vbLf))
                 writer.Close()
                 EventArrayAdd("1|evt|Email Send saved to " + sfdSaveSetup.FileName + "|evt|2", "info")
                 MsgBox("The email send file has been saved to " + sfdSaveSetup.FileName + ".", MsgBoxStyle.Information, "Save Successful")
@@ -188,7 +188,7 @@ Public Class DialogEmailSend
         strTo = txtTo.Text
         strFrom = txtFrom.Text
         strSubject = txtSubject.Text
-        strBody = rtxtBody.Text
+        strBody = rtxtBody.Text.Replace(vbLf, "'\n'")
         boolHtml = chkHTML.Checked
         ' File dialogs need a single-threaded apartment, so the thread is set to STA before it
         ' starts.
