@@ -61,6 +61,7 @@ Public Class DialogPixelCapture
             ' The screen copy is opaque, so ToArgb has alpha FF and dropping two hex digits leaves
             ' RRGGBB, e.g. &HFF3366CC gives "3366CC".
             pixelColor = bm.GetPixel(0, 0)
+            bm.Dispose()
 
             'Get HexColor
             Dim _hexColor As String = Hex(pixelColor.ToArgb).Remove(0, 2)
