@@ -140,7 +140,7 @@ Public Class DrawDialog
     End Sub
     Private Sub cmbThickness_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbThickness.SelectedIndexChanged
         TimerOutput.Start()
-        cmbThickness.Text = cmbThickness.SelectedText
+        If cmbThickness.SelectedIndex >= 0 Then cmbThickness.Text = cmbThickness.GetItemText(cmbThickness.SelectedItem)
     End Sub
     ''' <summary>
     ''' CheckedChanged fires for both the button being cleared and the one being set, so only the
@@ -496,6 +496,7 @@ Public Class DrawDialog
             strColor = strColor.Remove(0, 7)
             strColor = strColor.Remove(strColor.Count() - 1)
         End If
+        If setFont = "" Then Exit Function
         setFont = StringFont(setFont)
         setFont = setFont.Replace("Name=", "")
         setFont = setFont.Replace("Size=", "")
@@ -683,6 +684,7 @@ Public Class DrawDialog
                         intEndX = Cursor.Position.X : intEndY = Cursor.Position.Y : boolLocationLinesAdd = True
                     Else
                         bReturn = False
+                        Exit While
                     End If
                     strLocation = strLocation & ", " & CStr(intEndX) & " " & CStr(intEndY)
                     strLocationTimerTemp = strLocation
