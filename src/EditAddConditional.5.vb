@@ -47,11 +47,11 @@ Partial Public Class EditAddConditional
 
             Case "EACH"
 
-                str2value = "EACH"
+                If boolElse Then str2Evalue = "EACH" Else str2value = "EACH"
 
             Case "I"
 
-                str2value = "I"
+                If boolElse Then str2Evalue = "I" Else str2value = "I"
 
             Case "FILE"
 
@@ -381,10 +381,13 @@ Partial Public Class EditAddConditional
                                 End If
                             Catch ex As Exception
                                 Me.txtMousePos2.ForeColor = Color.Crimson
+                                MsgBox("The value for the port is invalid.  A port is a value of 1 through 65535.", MsgBoxStyle.Exclamation, "TCP PORT OPEN - Invalid Port")
+                                Me.txtMousePos2.Select()
+                                Return
                             End Try
                         End If
                         ' The port is appended only after it has passed the numeric and 1 to 65535
-                        ' checks, or after the conversion has thrown.
+                        ' checks.
                         If boolElse Then
                             str2Evalue &= "::" & strFullStringIPorls
                         Else
