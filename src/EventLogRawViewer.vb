@@ -54,14 +54,13 @@ Public Class EventLogRawViewer
         Try
             If rtxtEventLogReader.SelectedText = "" Then
                 ' An empty selection copies the whole log. Clipboard.SetText throws on an empty
-                ' string or a busy clipboard, and the catch swallows that, so Copy then does
-                ' nothing.
+                ' string or a busy clipboard, and the catch reports that to the user.
                 My.Computer.Clipboard.SetText(rtxtEventLogReader.Text)
             Else
                 My.Computer.Clipboard.SetText(rtxtEventLogReader.SelectedText)
             End If
         Catch ex As Exception
-
+            MsgBox("The log text could not be copied to the clipboard: " & ex.Message, MsgBoxStyle.Exclamation, "Copy")
         End Try
     End Sub
 
