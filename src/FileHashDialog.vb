@@ -176,14 +176,14 @@ Public Class FileHashDialog
                 ' PBhashsource_Click changes both.
                 SFDialog.OverwritePrompt = True
 
-                If SFDialog.ShowDialog() = DialogResult.OK Or SFDialog.FileName <> "" Then
+                If SFDialog.ShowDialog() = DialogResult.OK AndAlso SFDialog.FileName <> "" Then
                     strOutputPath = SFDialog.FileName
                     txtOutputPath.Text = strOutputPath
                 End If
 
             Else
                 'Save To Folder
-                If OFolderDialog.ShowDialog = DialogResult.OK Or OFolderDialog.SelectedPath <> "" Then
+                If OFolderDialog.ShowDialog = DialogResult.OK AndAlso OFolderDialog.SelectedPath <> "" Then
                     strOutputPath = OFolderDialog.SelectedPath
                     txtOutputPath.Text = strOutputPath
                 End If
@@ -203,14 +203,14 @@ Public Class FileHashDialog
             ' set back off here so choosing a source never asks to overwrite it.
             SFDialog.OverwritePrompt = False
 
-            If SFDialog.ShowDialog() = DialogResult.OK Or SFDialog.FileName <> "" Then
+            If SFDialog.ShowDialog() = DialogResult.OK AndAlso SFDialog.FileName <> "" Then
                 strHashSource = SFDialog.FileName
                 txtHashSource.Text = strHashSource
             End If
 
         Else
             'Select a folder hash source (non/recursive)
-            If OFolderDialog.ShowDialog = DialogResult.OK Or OFolderDialog.SelectedPath <> "" Then
+            If OFolderDialog.ShowDialog = DialogResult.OK AndAlso OFolderDialog.SelectedPath <> "" Then
                 strHashSource = OFolderDialog.SelectedPath
                 txtHashSource.Text = strHashSource
             End If
