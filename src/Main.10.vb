@@ -503,10 +503,10 @@ Partial Public Class Main
                 msv = msv.Remove(0, 1)
                 Dim strSplitm As String()
                 strSplitm = Split(msv, "-")
-                ' An entry with no "-" has no index 1 and throws out of this function, after
-                ' earlier entries have already moved the cursor.
+                ' An entry with no "-" has no index 1; its Y is left empty so the numeric check
+                ' below reports it.
                 strVariableA = strSplitm(0)
-                strVariableB = strSplitm(1)
+                strVariableB = If(strSplitm.Count > 1, strSplitm(1), "")
                 'see if the requested values are numerics
                 If IsNumeric(strVariableA) And IsNumeric(strVariableB) And IsNumeric(strWaitTime) Then
                     ' Negating X restores the sign that was removed from the front.
@@ -522,7 +522,7 @@ Partial Public Class Main
                 Dim strSplitm As String()
                 strSplitm = Split(msv, "-")
                 strVariableA = strSplitm(0)
-                strVariableB = strSplitm(1)
+                strVariableB = If(strSplitm.Count > 1, strSplitm(1), "")
                 'see if the requested values are numerics
                 If IsNumeric(strVariableA) And IsNumeric(strVariableB) And IsNumeric(strWaitTime) Then
                     Windows.Forms.Cursor.Position = New Point With {.X = ((strVariableA)), .Y = (strVariableB)}
