@@ -119,7 +119,9 @@ Partial Public Class Main
             ' reads "Hello" with a female teen voice at rate 3 without waiting.
             If boolasyncsync Then
                 speechSynth.Speak(builder)
+                speechSynth.Dispose()
             Else
+                AddHandler speechSynth.SpeakCompleted, Sub(sender, e) speechSynth.Dispose()
                 speechSynth.SpeakAsync(builder)
             End If
 
@@ -393,6 +395,9 @@ Partial Public Class Main
                 End If
             End If
         Catch ex As Exception
+            strErrorBack = " - Condition Input From File - Unexpected Error: " & ex.Message
+            EventArrayAdd("3|evt|Macro action - Input From File - Unexpected Error: '" & ex.Message & "'|evt|1", "err")
+            boolRunErrors = True
             Return False
         End Try
         Return True
@@ -608,6 +613,7 @@ Partial Public Class Main
                 If Not My.Computer.FileSystem.FileExists(strImageLocationPath) Then
                     strErrorBack = " - '" & strImageLocationPath & "' not found"
                     boolRunErrors = True
+                    Return False
                 Else
                     Dim bitmapImage As Bitmap = New Bitmap(strImageLocationPath)
                     ' Copying into a second bitmap and disposing the one loaded from the file

@@ -71,8 +71,15 @@ Namespace System.Speech.Synthesis
             End Using
         End Sub
 
+        Public Event SpeakCompleted As EventHandler
+
         Public Sub SpeakAsync(promptBuilder As PromptBuilder)
-            StartSpeaking(promptBuilder.sbText.ToString())
+            Dim p As Process = StartSpeaking(promptBuilder.sbText.ToString())
+            AddHandler p.Exited, Sub() RaiseEvent SpeakCompleted(Me, EventArgs.Empty)
+            p.EnableRaisingEvents = True
+        End Sub
+
+        Public Sub Dispose()
         End Sub
 
         Private Function StartSpeaking(strText As String) As Process
