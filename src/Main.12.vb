@@ -135,7 +135,7 @@ Partial Public Class Main
             Dim strMS As String = "0"
             Dim strAction As String = "Mouse Movement"
             Dim strSplit() As String
-            strSplit = Split(strLine, " ")
+            strSplit = Split(strLine.Trim, " ")
             If strSplit(0).ToLower = "after" Then
                 boolReturn = False
                 ' "After 100ms" gives "100". Without a leading "after", the delay stays "0".
@@ -257,6 +257,7 @@ Partial Public Class Main
 
             If lstClick_Left.SelectedIndex = e.Index Then
                 e.Graphics.FillRectangle(System.Drawing.Brushes.Blue, e.Bounds)
+                e.Graphics.DrawString(lstClick_Left.Items(e.Index).ToString, Me.Font, System.Drawing.Brushes.White, 0, e.Bounds.Y + 2)
             End If
         Catch ex As Exception
 
