@@ -101,6 +101,7 @@ Partial Public Class Main
     ''' succeeded, failed or was cancelled.
     ''' </summary>
     Private Shared Sub DownloadFileCallback2(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing Then My.Forms.Main.boolRunErrors = True
         My.Forms.Main.SetText_lblConditionProgress("")
         My.Forms.Main.boolConditionalDownloadingNow = False
         My.Forms.Main.PBStatusClicks.Value = 0
@@ -197,6 +198,7 @@ Partial Public Class Main
                             myip = mycomputerconnections(intNetInterface).GetIPProperties.UnicastAddresses(intNetInterface2).Address
 
                             BindSocket()
+                            Exit For
 
                         End If
                     Next
@@ -279,14 +281,20 @@ Partial Public Class Main
     ''' </summary>
     Public Sub OnReceive(ByVal asyncresult As System.IAsyncResult)
 
+        Try
+            socketz.EndReceive(asyncresult)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+
         If boolStarted Or boolShowNetworkPackets Then
 
             ' Bytes 2 and 3 are the IPv4 total length, big-endian. It is clamped so the payload
             ' loop below stays inside the buffer.
             Dim len As UInteger = BitConverter.ToUInt16(CType(Byteswap(bytedata, 2), Byte()), 0)
             If len > bytedata.Length Then len = CUInt(bytedata.Length)
-            sourceport = BitConverter.ToUInt16(CType(Byteswap(bytedata, 22), Byte()), 0)
-            destinationport = BitConverter.ToUInt16(CType(Byteswap(bytedata, 24), Byte()), 0)
+            sourceport = BitConverter.ToUInt16(CType(Byteswap(bytedata, 20), Byte()), 0)
+            destinationport = BitConverter.ToUInt16(CType(Byteswap(bytedata, 22), Byte()), 0)
             ' Byte 9 is the IPv4 protocol number. Numbers not listed here are shown as their
             ' decimal value.
             Select Case bytedata(9)
@@ -388,7 +396,7 @@ Partial Public Class Main
 
                         Dim intNetIndex As Integer = stringz.IndexOf(strPacketContainString)
 
-                        If intNetIndex > 0 Then
+                        If intNetIndex >= 0 Then
                             EventArrayAdd("43|evt|Macro condition - Network Packet Detect: String match|evt|2", "macro")
                             boolConditionCatch = True
                             boolStarted = False
