@@ -1009,19 +1009,22 @@ Partial Public Class Main
                         Dim strcp_var1 As String = strPixelVariable1.ToUpper
                         Dim strcp_var2 As String = strPixelVariable2.ToUpper
                         Dim boolvariableExist As Boolean = True
+                        Dim boolVar1Found As Boolean = False
+                        Dim boolVar2Found As Boolean = False
                         ' Names are matched as substrings of the stored entries after
-                        ' upper-casing. boolvariableExist is cleared as soon as either name is
-                        ' found; the error below is raised only when neither appears.
+                        ' upper-casing. boolvariableExist is cleared only when both names are
+                        ' found; otherwise the error below is raised.
                         For Each strCustomVariable As String In strCustomBmpVariables
                             If strCustomVariable.Contains(strcp_var1) Then
                                 EventArrayAdd("43|evt|Macro condition - Pixel Range " & strcp_var1 & " variable is ok|evt|2", "macro")
-                                boolvariableExist = False
+                                boolVar1Found = True
                             End If
                             If strCustomVariable.Contains(strcp_var2) Then
                                 EventArrayAdd("43|evt|Macro condition - Pixel Range " & strcp_var2 & " variable is ok|evt|2", "macro")
-                                boolvariableExist = False
+                                boolVar2Found = True
                             End If
                         Next
+                        If boolVar1Found And boolVar2Found Then boolvariableExist = False
                         If boolvariableExist = False Then
                             ' The bitmap lookup uses the %NAME% form, so missing percent signs are
                             ' added: "PIX1" becomes "%PIX1%".
@@ -1033,11 +1036,11 @@ Partial Public Class Main
                             Dim strcp_bmp2 As Bitmap = bmpCustomBmpVariables(Condition_ConvertVariables(strcp_var2, ""))
 
                             Dim boolmyCompare As Boolean = Condition_Run_CompareLiveBitmaps(strcp_bmp1, strcp_bmp2, False)
-                            ' A match makes the condition true only with the MATCHES operation. A
-                            ' mismatch makes it true only under IF NOT with MATCHES.
+                            ' A match makes the condition true only under IF with the MATCHES
+                            ' operation. A mismatch makes it true only under IF NOT with MATCHES.
                             If boolmyCompare = True Then
                                 EventArrayAdd("43|evt|Macro condition - Pixel Range " & strcp_var1 & " matches " & strcp_var2 & "|evt|2", "macro")
-                                If boolMatches = True Then
+                                If boolConditionIF AndAlso boolMatches = True Then
                                     boolConditionTrue = True
                                 End If
                             Else
@@ -1232,7 +1235,7 @@ Partial Public Class Main
                         If myint_1 Mod 2 = 0 Then boolConditionTrue = True
                     ElseIf boolOperation_IsOdd = True Then 'IS ODD '61%2=1
                         EventArrayAdd("43|evt|Macro condition - " & myint_1 & " MOD 2 - 1 |evt|2", "macro")
-                        If myint_1 Mod 2 = 1 Then
+                        If myint_1 Mod 2 <> 0 Then
                             boolConditionTrue = True
                         End If
                     Else
@@ -1262,7 +1265,7 @@ Partial Public Class Main
                                         EventArrayAdd("2|evt|Macro condition - '" & strResult & "' auto corrected to '%" & strResult & "%'|evt|3", "war")
                                         strResult = "%" & strResult & "%"
                                     End If
-                                    mydec_var2 = CInt(Condition_ConvertVariables(strResult, ""))
+                                    mydec_var2 = CDec(Condition_ConvertVariables(strResult, ""))
                                 End If
                             End If
                         End If
@@ -2268,25 +2271,25 @@ Partial Public Class Main
                             End If
                         End If
                         If boolOperation_GreaterThan = True Then
-                            If datax >= mousex Or datay < mousey Then
+                            If datax >= mousex Or datay >= mousey Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS " & strCondition & " !< " & StrmyMouseposlive & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_LessThan = True Then
-                            If datax <= mousex Or datay > mousey Then
+                            If datax <= mousex Or datay <= mousey Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS " & strCondition & " !> " & StrmyMouseposlive & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_GreaterThanEqualto = True Then
-                            If datax > mousex Or datay <= mousey Then
+                            If datax > mousex And datay > mousey Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS " & strCondition & " !<= " & StrmyMouseposlive & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_LessThanEqualTo = True Then
-                            If datax < mousex Or datay >= mousey Then
+                            If datax < mousex And datay < mousey Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS " & strCondition & " !>= " & StrmyMouseposlive & "|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
@@ -2422,16 +2425,16 @@ Partial Public Class Main
                 If boolCondition_PixelColor = True Or boolCondition_PixelRange = True Then
                     Try
                         If boolOperation_IsTheSame = True Then  'must match
-                            ' CInt(True) is -1 in VB, so this argument is -1 for PIXEL RANGE and 0
-                            ' for PIXEL COLOR.
-                            If Condition_RUN_PixelColor(strPixelColorValue, True, False, False, 1, 0, CInt(boolCondition_PixelRange), False) = True Then
+                            ' PIXEL RANGE passes its range text and the range flag; PIXEL COLOR
+                            ' passes its colour text.
+                            If Condition_RUN_PixelColor(If(boolCondition_PixelRange, strPixelRangeValue, strPixelColorValue), True, False, False, 1, 0, 0, boolCondition_PixelRange) = True Then
                                 EventArrayAdd("43|evt|Macro condition - Pixel color MATCH|evt|2", "macro")
                                 boolConditionTrue = True
                             Else
                                 boolConditionTrue = False
                             End If
                         ElseIf boolOperation_IsNotTheSame = True Then  'must NOT match
-                            If Condition_RUN_PixelColor(strPixelColorValue, False, True, False, 1, 0, CInt(boolCondition_PixelRange), False) = True Then
+                            If Condition_RUN_PixelColor(If(boolCondition_PixelRange, strPixelRangeValue, strPixelColorValue), False, True, False, 1, 0, 0, boolCondition_PixelRange) = True Then
                                 EventArrayAdd("43|evt|Macro condition - Pixel color NOT MATCH|evt|2", "macro")
                                 boolConditionTrue = True
                             Else
@@ -2797,8 +2800,8 @@ Partial Public Class Main
                         strOperation <> "PACKET CONTAINS STRING" And
                         strOperation <> "SOURCE ADDRESS" And
                         strOperation <> "DESTINATION ADDRESS" And
-                        strOperation <> "SOURCE PORT NUMBER" And
-                        strOperation <> "DESTINATION PORT NUMBER" Then
+                        strOperation <> "PACKET SOURCE PORT NUMBER" And
+                        strOperation <> "PACKET DEST PORT NUMBER" Then
                         ' Covers operations outside this list, that is the PACKET TYPE forms, on a
                         ' line without CONTINUE. A zero timeout ends the loop after one pass;
                         ' otherwise the loop keeps going until the timeout text appears in
