@@ -90,13 +90,9 @@ Partial Public Class Main
                             End If
                         End If
                     Catch ex As InvalidCastException
-                        If ex.Message.ToLower.Contains("conversion from string") Then
-                            strErrorBack = " - FAILURE to convert variable string to a number '" & arrParts(0) & "' or '" & arrParts(2) & "'. Check your variable values are numeric and are correctly formatted '100::=::300'. Each value is seperated via :: delim value"
-                            boolRunErrors = True
-                            Exit Function
-                        Else
-                            'unknown error return what is not expected 
-                        End If
+                        strErrorBack = " - FAILURE to convert variable string to a number '" & arrParts(0) & "' or '" & arrParts(2) & "'. Check your variable values are numeric and are correctly formatted '100::=::300'. Each value is seperated via :: delim value"
+                        boolRunErrors = True
+                        Exit Function
                     Catch ex As Exception
                         strErrorBack = " - FAILURE to define math equation with " & strValues & ".  Formatting may be incorrect. A correct example is '100::=::300'.  Each value is seperated via :: delim value. This error is unexpected: " & ex.Message
                         boolRunErrors = True
@@ -120,7 +116,7 @@ Partial Public Class Main
                     intVariableVal /= intValueRight
                 ElseIf operatorSelected = "^" Then
                     '^ POW
-                    If boolFromAction Then
+                    If boolFromAction Or boolCustomExpression Then
 
                     Else
                         If strAdditionalLeft = "^%" Then
@@ -132,7 +128,7 @@ Partial Public Class Main
                     'CInt used to convert results from Double into Integer
                     intVariableVal = CInt(intVariableVal ^ intValueRight)
                 ElseIf operatorSelected = "%" Then
-                    If boolFromAction Then
+                    If boolFromAction Or boolCustomExpression Then
                         EventArrayAdd("43|evt|Macro condition - " & intVariableVal & " MOD " & intValueRight & "|evt|2", "macro")
                         ' Mod by zero throws DivideByZeroException, caught below. The remainder
                         ' takes the sign of the left value: -7 Mod 3 gives -1.
@@ -213,6 +209,7 @@ Partial Public Class Main
                 ' Four characters are needed before Substring(0, 4) can read SIGN or SQRT.
                 If strValues.Length < 4 Then
                     strErrorBack = " - Condition failed while calcularing the arithmetric.  Did you mean SIGN to extract the SIGN(X) value? or SQRT to calculate the square root?"
+                    boolRunErrors = True
                     Exit Function
                 Else
                     ' Text that is exactly "SQRT" takes the root of the current value, so 16
