@@ -70,12 +70,11 @@ Partial Public Class Main
                             decNum1 = CDec(Condition_ConvertVariables(strValue(2), "")) 'the expected value
                         End If
                     Catch ex As InvalidCastException
-                        ' Only failed string-to-number conversions are reported here.
-                        If ex.Message.ToLower.Contains("conversion from string") Then 'numerals requested to be converted - bad entry
-                            strErrorBack = " - FAILURE to convert variable string to a number '" & strValue(0) & "' or '" & strValue(2) & "'. Check your variable values are numeric and are correctly formatted '100::=::300'. Each value is seperated via :: delim value"
-                            boolRunErrors = True
-                            Exit Function
-                        End If
+                        ' Failed string-to-number conversions are reported here.
+                        'numerals requested to be converted - bad entry
+                        strErrorBack = " - FAILURE to convert variable string to a number '" & strValue(0) & "' or '" & strValue(2) & "'. Check your variable values are numeric and are correctly formatted '100::=::300'. Each value is seperated via :: delim value"
+                        boolRunErrors = True
+                        Exit Function
                     Catch ex As Exception
                         strErrorBack = " - FAILURE to define math equation with " & strValues & ".  Formatting may be incorrect. A correct example is '100::=::300'.  Each value is seperated via :: delim value. This error is unexpected: " & ex.Message
                         boolRunErrors = True
@@ -103,7 +102,7 @@ Partial Public Class Main
                         If strModifier2 = "^%" Then
                             decNum2 = CDec(Condition_ConvertVariables(strModifier3, ""))
                         Else
-                            decNum2 = CDec(Condition_ConvertVariables(strValue(0), ""))
+                            If Not boolCustomExpression Then decNum2 = CDec(Condition_ConvertVariables(strValue(0), ""))
                         End If
                     End If
                     ' The ^ operator works in Double, and CDec converts the result back. For
@@ -123,7 +122,7 @@ Partial Public Class Main
                             EventArrayAdd("43|evt|Macro condition - " & decMatchedVar & " MOD " & decNum2 & "|evt|2", "macro")
                             decMatchedVar = CDec(decMatchedVar Mod decNum2)
                         Else
-                            decNum2 = CDec(Condition_ConvertVariables(strValue(0), ""))
+                            If Not boolCustomExpression Then decNum2 = CDec(Condition_ConvertVariables(strValue(0), ""))
                             EventArrayAdd("43|evt|Macro condition - " & decMatchedVar & " MOD " & decNum2 & "|evt|2", "macro")
                             decMatchedVar = CDec(decMatchedVar Mod decNum2)
                         End If
@@ -177,16 +176,16 @@ Partial Public Class Main
                 strModifier3 = strValues.Substring(3)
                 If strModifier2.ToUpper = "MAX" Then
                     decNum2 = CDec(Condition_ConvertVariables(strModifier3, ""))
-                    ' Both values are rounded to Long first, so fractions are lost. For example
-                    ' MAX of 2.7 and 1 gives 3.
-                    Dim dec1 As Long = CLng(decMatchedVar)
-                    Dim dec2 As Long = CLng(decNum2)
+                    ' Both values keep their fractions. For example
+                    ' MAX of 2.7 and 1 gives 2.7.
+                    Dim dec1 As Decimal = decMatchedVar
+                    Dim dec2 As Decimal = decNum2
                     EventArrayAdd("43|evt|Macro condition - " & decMatchedVar & " MAX " & decNum2 & "|evt|2", "macro")
                     decMatchedVar = CDec(Math.Max(dec1, dec2))
                 ElseIf strModifier2.ToUpper = "MIN" Then
                     decNum2 = CDec(Condition_ConvertVariables(strModifier3, ""))
-                    Dim dec1 As Long = CLng(decMatchedVar)
-                    Dim dec2 As Long = CLng(decNum2)
+                    Dim dec1 As Decimal = decMatchedVar
+                    Dim dec2 As Decimal = decNum2
                     EventArrayAdd("43|evt|Macro condition - " & decMatchedVar & " MIN " & decNum2 & "|evt|2", "macro")
                     decMatchedVar = CDec(Math.Min(dec1, dec2))
                 Else
@@ -198,6 +197,7 @@ Partial Public Class Main
                 ' "SQRT".
                 If strValues.Length < 4 Then
                     strErrorBack = " - Condition failed while calcularing the arithmetric.  Did you mean SIGN to extract the SIGN(X) value? or SQRT to calculate the square root?"
+                    boolRunErrors = True
                     Exit Function
                 ElseIf strValues.Length = 4 Then 'hacked method to handle sqrt %%
                     If strValues.ToUpper = "SQRT" Then
