@@ -34,7 +34,7 @@ Partial Public Class Main
             ' chain. Anything else skips straight to the success log and is returned unchanged.
             If Len(strOriginalValue) > 10 And strOriginalValue.Contains(".") Then
                 'function
-                Dim strFunctions As String() = Split(strOriginalValue, ".")
+                Dim strFunctions As String() = SplitFunctionChain(strOriginalValue)
                 If strFunctions.Count > 1 Then
                     ' Segments run in written order, so "x.trim.padleft(5)" trims before padding.
                     For Each Fu As String In strFunctions
@@ -78,22 +78,21 @@ Partial Public Class Main
                             ElseIf Fu.ToLower.Contains("length") Then
                                 strValue = strValue.Length
                             ElseIf Fu.ToLower.StartsWith("indexof") Then
-                                ' Replace is case-sensitive, so the prefix is only stripped when
-                                ' written in lowercase. Every ")" is removed, including any inside
-                                ' the argument.
-                                Dim conditions As String = Fu.Replace("indexof(", "")
+                                ' The prefix is stripped whatever its case. Every ")" is removed,
+                                ' including any inside the argument.
+                                Dim conditions As String = Replace(Fu, "indexof(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 ' The third argument asks for the first item only, so a quoted
                                 ' search text with no second item is accepted.
                                 strIndexpos = Condition_RUN_VariableFunctionsDo(conditions, True, True)
                                 strValue = strValue.IndexOf(strIndexpos)
                             ElseIf Fu.ToLower.Contains("lastindexof") Then
-                                Dim conditions As String = Fu.Replace("lastindexof(", "")
+                                Dim conditions As String = Replace(Fu, "lastindexof(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 strIndexpos = Condition_RUN_VariableFunctionsDo(conditions, True, True)
                                 strValue = strValue.LastIndexOf(strIndexpos)
                             ElseIf Fu.ToLower.Contains("insert") Then
-                                Dim conditions As String = Fu.Replace("insert(", "")
+                                Dim conditions As String = Replace(Fu, "insert(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 strIndexpos = Condition_RUN_VariableFunctionsDo(conditions, True)
                                 strItem1 = Condition_RUN_VariableFunctionsDo(conditions, False)
@@ -112,7 +111,7 @@ Partial Public Class Main
                                 ' index past the end of the text throws into the catch below.
                                 strValue = strValue.Insert(strIndexpos, strItem1)
                             ElseIf Fu.ToLower.Contains("padleft") Then
-                                Dim conditions As String = Fu.Replace("padleft(", "")
+                                Dim conditions As String = Replace(Fu, "padleft(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 If Not IsNumeric(conditions) Then Throw New Exception("padleft(" + conditions + ") - Failed with 'value not numeric'.  Skipping function...")
                                 strCount = conditions
@@ -121,13 +120,13 @@ Partial Public Class Main
                                 ' length leaves the value unchanged.
                                 strValue = strValue.PadLeft(strCount, "."c)
                             ElseIf Fu.ToLower.Contains("padright") Then
-                                Dim conditions As String = Fu.Replace("padright(", "")
+                                Dim conditions As String = Replace(Fu, "padright(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 If Not IsNumeric(conditions) Then Throw New Exception("padright(" + conditions + ") - Failed with 'value not numeric'.  Skipping function...")
                                 strCount = conditions
                                 strValue = strValue.PadRight(strCount, "."c)
                             ElseIf Fu.ToLower.Contains("remove") Then
-                                Dim conditions As String = Fu.Replace("remove(", "")
+                                Dim conditions As String = Replace(Fu, "remove(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 ' Reset so a count left over from an earlier segment cannot carry
                                 ' into this one.
@@ -154,7 +153,7 @@ Partial Public Class Main
                                     strValue = strValue.Remove(strIndexpos)
                                 End If
                             ElseIf Fu.ToLower.Contains("replace") Then
-                                Dim conditions As String = Fu.Replace("replace(", "")
+                                Dim conditions As String = Replace(Fu, "replace(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 strItem1 = Condition_RUN_VariableFunctionsDo(conditions, True)
                                 strItem2 = Condition_RUN_VariableFunctionsDo(conditions, False)
@@ -174,7 +173,7 @@ Partial Public Class Main
                                 ' Replaces every occurrence, and the match is case-sensitive.
                                 strValue = strValue.Replace(strItem1, strItem2)
                             ElseIf Fu.ToLower.Contains("substring") Then
-                                Dim conditions As String = Fu.Replace("substring(", "")
+                                Dim conditions As String = Replace(Fu, "substring(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 strCount = "0"
                                 strIndexpos = Condition_RUN_VariableFunctionsDo(conditions, True)
@@ -199,7 +198,7 @@ Partial Public Class Main
                                     strValue = strValue.Substring(strIndexpos)
                                 End If
                             ElseIf Fu.ToLower.Contains("split") Then
-                                Dim conditions As String = Fu.Replace("split(", "")
+                                Dim conditions As String = Replace(Fu, "split(", "", , , CompareMethod.Text)
                                 conditions = conditions.Replace(")", "")
                                 strItem1 = Condition_RUN_VariableFunctionsDo(conditions, True, True)
                                 strItem2 = Condition_RUN_VariableFunctionsDo(conditions, False)
@@ -215,11 +214,12 @@ Partial Public Class Main
                                     Dim i As Integer = CInt(ss(1))
                                     If ss(1) = "2" Then Throw New Exception("split(" + conditions + ") - Failed with 'Could not interpret split strings: " + ss(2) + "'. Skipping function...")
                                 End If
-                                ' Only the first piece of the split is kept, whichever way the
-                                ' test below goes.
-                                Dim arrItems As String() = Split(strItem1, strItem2)
+                                ' The value is split on the first argument and the piece at the
+                                ' index given by the second argument is kept. A single piece is
+                                ' kept as it is.
+                                Dim arrItems As String() = Split(strValue, strItem1)
                                 If arrItems.Count > 1 Then
-                                    strValue = arrItems(0)
+                                    strValue = arrItems(CInt(strItem2))
                                 Else
                                     strValue = arrItems(0)
                                 End If
@@ -239,6 +239,32 @@ Partial Public Class Main
         ' Success is logged as a macro event carrying both the expression and its result.
         EventArrayAdd("43|evt|String Function: '" + strOriginalValue + "' returned '" + strValue + "'|evt|2", "macro")
         Return strValue
+    End Function
+
+    ' Splits a function chain on dots that are outside parentheses. Inside parentheses, quoted
+    ' text is skipped so a quote may hold a dot or a bracket.
+    Private Function SplitFunctionChain(strChain As String) As String()
+        Dim lstParts As New System.Collections.Generic.List(Of String)
+        Dim intStart As Integer = 0
+        Dim intDepth As Integer = 0
+        Dim chQuote As Char = ChrW(0)
+        For pos As Integer = 0 To strChain.Length - 1
+            Dim Ch As Char = strChain(pos)
+            If chQuote <> ChrW(0) Then
+                If Ch = chQuote Then chQuote = ChrW(0)
+            ElseIf intDepth > 0 And (Ch = "'"c Or Ch = """"c) Then
+                chQuote = Ch
+            ElseIf Ch = "("c Then
+                intDepth += 1
+            ElseIf Ch = ")"c And intDepth > 0 Then
+                intDepth -= 1
+            ElseIf Ch = "."c And intDepth = 0 Then
+                lstParts.Add(strChain.Substring(intStart, pos - intStart))
+                intStart = pos + 1
+            End If
+        Next
+        lstParts.Add(strChain.Substring(intStart))
+        Return lstParts.ToArray
     End Function
 
     ''' <summary>
@@ -291,7 +317,7 @@ Partial Public Class Main
                         ' The separator must come directly after the closing quote. The character
                         ' at findClosingChar+1 is dropped as the comma, and the rest is trimmed.
                         strItem2 = strOpts.Substring(findClosingChar + 1).Remove(0, 1).Trim
-                        If strItem2(0) = "'" Or strOpts(0) = """" Then
+                        If strItem2(0) = "'" Or strItem2(0) = """" Then
                             Dim findClosingChar2 As Integer = 0
                             If strItem2(0) = "'" Then
                                 Dim pos As Integer = 0
@@ -316,8 +342,8 @@ Partial Public Class Main
                                     pos = pos + 1
                                 Next
                             End If
-                            strItem2 = strOpts.Substring(findClosingChar, findClosingChar2).Remove(0, 1).Trim
-                            strItem3 = strOpts.Substring(findClosingChar + (findClosingChar2 + 1) + (strItem2.Length)).Remove(0, 1).Trim
+                            strItem3 = strItem2.Substring(findClosingChar2 + 1).Remove(0, 1).Trim
+                            strItem2 = strItem2.Substring(0, findClosingChar2).Remove(0, 1).Trim
                             'found second
                             If strItem3.Contains("'") Then
                                 strItem3 = strItem3.Replace("'", "")
@@ -341,12 +367,12 @@ Partial Public Class Main
                 Else
                     'boolOnlyFirstItem
                 End If
-                If boolAndstrString Then
+                If boolAndstrString And strItem3 = "" Then
                     strItem3 = strOpts.Substring(findClosingChar + 1).Remove(0, 1).Trim
                     If strItem3.Contains("'") Then
-                        strItem3 = strItem2.Replace("'", "")
+                        strItem3 = strItem3.Replace("'", "")
                     Else
-                        strItem3 = strItem2.Replace("""", "")
+                        strItem3 = strItem3.Replace("""", "")
                     End If
                 End If
             Else
