@@ -129,8 +129,8 @@ Partial Public Class Main
                     Dim varArray() As String = Split(strActionConverted, ":", 2)
                     If varArray.Count >= 2 Then
                         If IsNumeric(varArray(1)) Then
-                            Dim intPos As Integer = varArray(0).Length + 1
-                            Dim intPos2 As Integer = varArray(1).Length + 2
+                            Dim intPos As Integer = strAction.Length
+                            Dim intPos2 As Integer = 2
 
                             Dim strSendMessage As String = Mid(strCommand, VK_RETURN + intPos + intPos2)
                             'We have a message to send along with an IP and Port
