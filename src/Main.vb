@@ -108,6 +108,7 @@ Partial Public Class Main
 
                         Else
                             boolFormatError = True
+                            strArrayLineNumber = strDelim1
 
                             ' Only the first problem line is kept for the message, as a one-based
                             ' position.
@@ -153,17 +154,19 @@ Partial Public Class Main
 
             Settings.PBOptionsMacro.Maximum = a.Count
 
-            Settings.PBOptionsMacro.Value = 1
+            Settings.PBOptionsMacro.Value = Math.Min(1, a.Count)
 
             Settings.PBOptionsMacro.Enabled = True
             Settings.PBOptionsMacro.Visible = True
+
+            Dim iLastWrittenLine As Integer = a.Count(Function(s) s <> "") - 1
 
             ' Empty entries are skipped here, so they drop out of the editor text. The list box
             ' path keeps them.
             For Each linetext In a
 
                 If linetext <> "" Then
-                    If iCurrentLine = a.Count - 1 Then
+                    If iCurrentLine = iLastWrittenLine Then
                         Settings.SetText_rtxtOptionsMacro(linetext)
                     Else
                         Settings.SetText_rtxtOptionsMacro(linetext & vbCrLf)
