@@ -279,6 +279,7 @@ Partial Module Module1
             ' raises an exception instead of returning False.
             Reg3 = My.Computer.Registry.CurrentUser.OpenSubKey(strKey, True)
             If Not Reg3 Is Nothing Then
+                Reg3.Close()
                 Return True
             Else
                 Return False
@@ -287,8 +288,9 @@ Partial Module Module1
         Else
             If boolHKCR Then
                 Dim Reg3 As RegistryKey
-                Reg3 = My.Computer.Registry.ClassesRoot.OpenSubKey(strKey, True)
+                Reg3 = My.Computer.Registry.ClassesRoot.OpenSubKey(strKey, False)
                 If Not Reg3 Is Nothing Then
+                    Reg3.Close()
                     Return True
                 Else
                     Return False
