@@ -65,9 +65,14 @@ Partial Module Module1
                             currentField2 = currentRow(1) & "=" & currentRow(2) & "=" & currentRow(3) & "=" & currentRow(4)
                             fntFont = GetFont(currentField2)
                         ElseIf currentField = "MacroColor" Then
-                            For Each currentField2 In currentRow
-                                If (Not currentField2 = currentField) Then
-                                    currentField3 = currentField2
+                            If currentRow.Length > 1 Then
+                                ' A custom color is saved as "Color [A=.., R=.., G=.., B=..]", which
+                                ' the delimiter splits, so the fields after the key are rejoined.
+                                currentField3 = String.Join("=", currentRow, 1, currentRow.Length - 1)
+                                Dim mArgb As Match = Regex.Match(currentField3, "A=(\d+),\s*R=(\d+),\s*G=(\d+),\s*B=(\d+)")
+                                If mArgb.Success Then
+                                    clrForeColor = Color.FromArgb(CInt(mArgb.Groups(1).Value), CInt(mArgb.Groups(2).Value), CInt(mArgb.Groups(3).Value), CInt(mArgb.Groups(4).Value))
+                                Else
                                     ' This strips the first seven characters, which is the length
                                     ' of "Color [". A stored "Color [Red]" becomes "Red]" here and
                                     ' "Red" after the next line. A value shorter than seven
@@ -79,7 +84,7 @@ Partial Module Module1
                                     ' zero.
                                     clrForeColor = Color.FromName(currentField3)
                                 End If
-                            Next
+                            End If
                         ElseIf currentField = "GlobalBackgroundColor" Then
                             For Each currentField2 In currentRow
                                 If (Not currentField2 = currentField) Then
