@@ -22,7 +22,7 @@ Partial Module Module1
             ' Passing False overwrites rather than appends, so the file is truncated as soon as it
             ' opens. If a later write fails, the file may hold only the lines written before the
             ' failure.
-            Dim i As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(My.Application.Info.DirectoryPath & "\MMM_Settings.ini", False)
+            Using i As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(My.Application.Info.DirectoryPath & "\MMM_Settings.ini", False)
             ' Booleans are concatenated as the text "True" or "False". Numbers are concatenated as
             ' their text form.
             i.WriteLine("Version=" & intVersion)
@@ -214,6 +214,7 @@ Partial Module Module1
             i.WriteLine("DeleteINIonExit=" & boolDeleteIniOnExit)
             i.WriteLine("NeverWriteToReg=" & boolNeverWritetoRegistry)
             i.Close()
+            End Using
         Catch ex As Exception
             EventArrayAdd("3|evt|Saving settings - creating and saving failed.  Error: " & ex.Message & "|evt|2", "err")
             Return False
