@@ -73,7 +73,7 @@ Partial Module Module1
 
             ' A non-empty obj takes priority and is stored instead of strValue, keeping its own
             ' type.
-            If Not obj = "" Then
+            If obj IsNot Nothing AndAlso Not obj.Equals("") Then
                 ' SetValue creates the key if it does not exist yet.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", strName, obj)
             Else
