@@ -359,7 +359,6 @@ Partial Module Module1
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Record Modifier, " & CStr(inthotkeyrecord_mod) & vbCrLf _
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Record Key, " & inthotkeyrecord_key.ToString & vbCrLf _
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Record Enabled, " & CStr(inthotkeyrecord_enabled) & vbCrLf _
-        & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Master Kill Enabled, " & CStr(ntkmaster_enabled) & vbCrLf _
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Stop Modifier, " & CStr(inthotkey_mod) & vbCrLf _
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Stop Key, " & inthotkey_key.ToString & vbCrLf _
         & "HKCU\Software\Cybetor\MiniMouseMacroPro\, Hotkey Stop Enabled, " & CStr(inthotkeystop_enabled) & vbCrLf _
