@@ -17,6 +17,15 @@ Public Class NetworkPackets
 
         boolShowNetworkPackets = False
 
+        Try
+            If boolStreamtoFile = True Then
+                boolStreamtoFile = False
+                fileStreamtoFileLoc.Close()
+            End If
+        Catch ex As Exception
+
+        End Try
+
         If boolConditionalDisplay = False Then
             Try
                 If boolHasBuiltSocket = True Then
@@ -121,6 +130,7 @@ Public Class NetworkPackets
                 boolConditionTrue = True
                 Try
                     If boolStreamtoFile = True Then
+                        boolStreamtoFile = False
                         fileStreamtoFileLoc.Close()
                     End If
                     Thread.Sleep(1000)
@@ -149,11 +159,13 @@ Public Class NetworkPackets
             Try
                 mycomputerconnections = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces
 
-                ' Items are added without clearing, so each pass through here appends the whole
-                ' list again.
+                ' Names already in the list are skipped, so a later pass through here adds only
+                ' new ones.
                 For t = 0 To mycomputerconnections.Length - 1
 
-                    cmbNetAdapters.Items.Add(mycomputerconnections(t).Name)
+                    If Not cmbNetAdapters.Items.Contains(mycomputerconnections(t).Name) Then
+                        cmbNetAdapters.Items.Add(mycomputerconnections(t).Name)
+                    End If
 
                 Next
 
