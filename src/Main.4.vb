@@ -157,7 +157,7 @@ Partial Public Class Main
                             Case "BEEP"
                                 System.Media.SystemSounds.Beep.Play()
                             Case "QUESTION"
-                                System.Media.SystemSounds.Hand.Play()
+                                System.Media.SystemSounds.Question.Play()
                             Case "SUCCESS HIGH"
                                 If boolSync = True Then
                                     My.Computer.Audio.Play(My.Resources.success_high, AudioPlayMode.WaitToComplete)

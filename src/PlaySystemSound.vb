@@ -153,7 +153,7 @@ Public Class PlaySystemSound
             If strSoundSelected.ToUpper = "BEEP" Then
                 System.Media.SystemSounds.Beep.Play()
             ElseIf strSoundSelected.ToUpper = "QUESTION" Then
-                System.Media.SystemSounds.Hand.Play()
+                System.Media.SystemSounds.Question.Play()
             Else  ' Play the WAV file
                 ' The preview always uses Play, whatever the sync choice; a missing or invalid WAV
                 ' file raises an error here, which is shown in a message box.
