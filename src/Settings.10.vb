@@ -315,6 +315,7 @@ Partial Public Class Settings
                 writer = My.Computer.FileSystem.OpenTextFileWriter(dlg.FileName, False)
 
                 For Each row As DataGridViewRow In DataGridViewQuickLaunch.Rows
+                    If row.IsNewRow = True Then Continue For
 
                     Dim qlM As String = "" 'Macro Name
                     Dim qlC As String = "False" 'On or Off
