@@ -492,7 +492,7 @@ Partial Public Class Settings
     ''' The total entry limit is the only box checked with the over 2000 prompt enabled.
     ''' </summary>
     Private Sub txtEvent_LogEntryLimit_TextChanged(sender As Object, e As EventArgs) Handles txtEvent_LogEntryLimit.TextChanged
-        If doeventtextcheck(txtEvent_LogEntryLimit.Text, txtEvent_LogEntryLimit) = True Then
+        If doeventtextcheck(txtEvent_LogEntryLimit.Text, txtEvent_LogEntryLimit, True) = True Then
             intEventLogEntryLimit = CInt(txtEvent_LogEntryLimit.Text)
             TABEventLogShow()
         End If
