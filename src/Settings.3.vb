@@ -389,6 +389,9 @@ Partial Public Class Settings
         ElseIf boolNeverWritetoIni = True And boolNeverWritetoRegistry = True Then
             EventArrayAdd("2|evt|Settings not saved|evt|1", "war")
             MsgBox("Both options 'Never write to Registry' & 'Never write to INI' are selected." & vbNewLine + "No settings can be saved.", vbExclamation, "Can not save")
+        Else
+            EventArrayAdd("2|evt|Settings not saved|evt|1", "war")
+            MsgBox("Settings were not saved", vbExclamation, "Save Settings")
         End If
     End Sub
 
