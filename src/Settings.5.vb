@@ -204,10 +204,8 @@ Partial Public Class Settings
             WAVError = New System.Media.SoundPlayer(My.Resources.error_low)
             picError.Select()
         ElseIf cmbError.SelectedItem.ToString = "Custom..." Then
-            ' Unlike the other two combos, this clears the previous location before the dialog
-            ' opens. A cancelled dialog then leaves WAVError with no file, while strSoundError
-            ' keeps its old value.
-            WAVError.SoundLocation = ""
+            ' As with the other two combos, a cancelled dialog leaves WAVError and strSoundError
+            ' as they were.
             If OpenFileDialogSounds.ShowDialog = DialogResult.OK Then
                 Dim file_path As String = OpenFileDialogSounds.FileName
                 Dim file_name As String = OpenFileDialogSounds.SafeFileName
@@ -263,7 +261,7 @@ Partial Public Class Settings
     End Sub
     ''' <summary>
     ''' Worker-thread body, also called directly on the UI thread by the mouse-enter, mouse-leave
-    ''' and text-change handlers. It clears boolVariableAutoRefresh itself, so one call runs a
+    ''' and text-change handlers. A call made while boolVariableAutoRefresh is False runs a
     ''' single pass of the loop.
     ''' </summary>
     Private Sub GetVarsinTextBox() 'thread callback SUB
@@ -272,20 +270,29 @@ Partial Public Class Settings
             ' The text argument is passed on, but the boxes are refilled from the variable arrays,
             ' not from this string.
             SetText_txtVars("")
-            Dim imageRotate As Image = picRefresh.BackgroundImage
             ' RotateFlip turns the picture already on picRefresh, so each pass advances the
             ' refresh icon a quarter turn. Four passes bring it back upright.
-            imageRotate.RotateFlip(RotateFlipType.Rotate90FlipNone)
-            picRefresh.BackgroundImage = imageRotate
+            RotateRefreshImage()
             TABVariablesShow(False)
             SetObj_picRefresh(picRefresh)
-            boolVariableAutoRefresh = False
             If boolVariableAutoRefresh = False Then ' if picRefresh is clicked again the thread will exit when boolVariableAutoRefresh becomes false
                 boolVariableAutoRefreshFinished = True
             Else
                 Thread.Sleep(100)
             End If
         Loop
+    End Sub
+    Private Sub RotateRefreshImage()
+        Try
+            If Me.InvokeRequired Then
+                Me.Invoke(New MethodInvoker(AddressOf RotateRefreshImage))
+            Else
+                Dim imageRotate As Image = picRefresh.BackgroundImage
+                imageRotate.RotateFlip(RotateFlipType.Rotate90FlipNone)
+                picRefresh.BackgroundImage = imageRotate
+            End If
+        Catch ex As Exception
+        End Try
     End Sub
     ''' <summary>
     ''' Invoke runs this on the UI thread and blocks the worker until it returns. The arrays must
