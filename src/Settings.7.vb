@@ -133,6 +133,7 @@ Partial Public Class Settings
                     ' Returns without waiting for the elevated copy. No success message is shown
                     ' on this branch, and boolmmmfileassociation is not changed here.
                     Process.Start()
+                    Process.Dispose()
 
                 Else
                     ' Before version 6, or off Windows, there is no UAC, so the registry is written directly from
