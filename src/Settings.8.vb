@@ -11,11 +11,10 @@ Partial Public Class Settings
     ''' </summary>
     Private Sub TrackbarLClickSensitivity_Scroll(sender As Object, e As EventArgs) Handles TrackbarLClickSensitivity.Scroll
 
-        ' A scroll that lands on 1000 is ignored while intSleepLClick is below 1000, so the value
-        ' and the label stay as they were. When the stored value is 1000 or more, it is replaced
-        ' by 1000.
+        ' A scroll that lands on 1000 is ignored while intSleepLClick is above 1000, so a typed
+        ' value beyond the bar is kept. Any other position, including 1000 from below, is stored.
         If TrackbarLClickSensitivity.Value = 1000 Then
-            If intSleepLClick < 1000 Then
+            If intSleepLClick > 1000 Then
                 Exit Sub
             End If
         End If
@@ -56,11 +55,11 @@ Partial Public Class Settings
 
     Private Sub TrackBarMouseCaptureRatio_Scroll(sender As Object, e As EventArgs) Handles TrackBarMouseCaptureRatio.Scroll
 
-        ' This is the same rule as the key timer, with 500. Landing on 500 changes nothing while
-        ' intMouseCaptureRatio is below 500, and a stored value of 500 or more is set back to 500.
+        ' Landing on 500 changes nothing while intMouseCaptureRatio is above 500, so a typed value
+        ' beyond the bar is kept. Any other position, including 500 from below, is stored.
         ' lblMouseCaptureRatio_Click can store a value above the bar's Maximum.
         If TrackBarMouseCaptureRatio.Value = 500 Then
-            If intMouseCaptureRatio < 500 Then
+            If intMouseCaptureRatio > 500 Then
                 Exit Sub
             End If
         End If
