@@ -557,6 +557,7 @@ Partial Public Class Settings
 
     Private Sub cmbHkStopPlay_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHkStopPlay.SelectedIndexChanged
         intHKStopPlay_cmb = cmbHkStopPlay.SelectedIndex
+        doRegisterActiveHotkeys()
     End Sub
 
     Private Sub cmbHkMasterKill_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHkMasterKill.SelectedIndexChanged
