@@ -97,6 +97,7 @@ Public Class TCPServices
             Finally
                 If sendStatus Then strRemouteOutputSend = "Send OK (" + remoteAddress + ":" + CStr(remotePort) + ")" & vbNewLine
                 boolRemoteOutputSend = True
+                .Close()
                 RaiseEvent sendOK(sendStatus)
             End Try
         End With
@@ -109,6 +110,7 @@ Public Class TCPServices
         Dim client As TcpClient
         Dim tmpExAddress As String
         Dim acceptVar As Boolean = False
+        Dim dataPosted As Boolean = False
 
         If Not isConnected Then Return
         Try
@@ -117,7 +119,7 @@ Public Class TCPServices
             client.ReceiveTimeout = 5000
             iRemote = client.Client.RemoteEndPoint
             pLocal = client.Client.LocalEndPoint
-            Dim senderIP As String() = Split(iRemote.ToString, ":")
+            Dim senderIP As String() = {DirectCast(iRemote, Net.IPEndPoint).Address.ToString}
             If boolConnectionListEnable_remote Then
                 If strConnectionList.Contains(",") Then
                     Dim connectionArray() As String = Split(strConnectionList, ",")
@@ -181,7 +183,15 @@ Public Class TCPServices
                             End If
                         Next
                     Else
-                        If senderIP(0) = strConnectionList Then acceptVar = True
+                        Dim parseTest As System.Net.IPAddress = System.Net.IPAddress.Any
+                        If strConnectionList = "" OrElse System.Net.IPAddress.TryParse(strConnectionList, parseTest) Then
+                            If senderIP(0) = strConnectionList Then acceptVar = True
+                        Else
+                            tmpExAddress = strConnectionList
+                            For Each hostIP As System.Net.IPAddress In System.Net.Dns.GetHostAddresses(Trim(strConnectionList))
+                                If senderIP(0) = hostIP.ToString Then acceptVar = True
+                            Next
+                        End If
                     End If
                     If acceptVar = False Then
                         tmpExAddress = senderIP(0)
@@ -204,6 +214,8 @@ Public Class TCPServices
             EventArrayAdd("3|evt|TCP Connect - Connection disposed (internal unexpected): " + ex2.Message + "|evt|1", "err")
             Exit Sub
         Catch ex As Exception
+            If client IsNot Nothing Then client.Close()
+            RestartAccept()
             If ex.Message = "No such host is known" Then
                 EventArrayAdd("2|evt|TCP Connect (Receive) - Whitelist: '" + tmpExAddress + "' is a bad IP/NAME. Aborting..|evt|2", "war")
                 Exit Sub
@@ -222,9 +234,13 @@ Public Class TCPServices
                 If lenRead = 0 Then
                     Throw New IO.IOException("Connection closed before any data was received")
                 End If
-                ReDim bRead(lenRead - 1)
-                .GetStream.Read(bRead, 0, bRead.Length)
-                sBuilder.Append(Encoding.ASCII.GetString(bRead, 0, bRead.Length))
+                Do
+                    ReDim bRead(lenRead - 1)
+                    lenRead = .GetStream.Read(bRead, 0, bRead.Length)
+                    sBuilder.Append(Encoding.ASCII.GetString(bRead, 0, lenRead))
+                    If Not .Client.Poll(.ReceiveTimeout * 1000, SelectMode.SelectRead) Then Exit Do
+                    lenRead = .Available
+                Loop While lenRead > 0
                 .Close()
                 receiveStatus = True
             End With
@@ -245,10 +261,11 @@ Public Class TCPServices
         End Try
         Try
             sc.Post(New SendOrPostCallback(AddressOf OnDatareceived), sBuilder.ToString)    '// raises the "Datareceived Event"
+            dataPosted = True
             server.BeginAcceptTcpClient(AddressOf DoAccept, server)                         '// start accept cycle again
         Catch ex5 As Exception
             Try
-                sc.Post(New SendOrPostCallback(AddressOf OnDatareceived), sBuilder.ToString)    '// raises the "Datareceived Event"
+                If Not dataPosted Then sc.Post(New SendOrPostCallback(AddressOf OnDatareceived), sBuilder.ToString)    '// raises the "Datareceived Event"
                 server.BeginAcceptTcpClient(AddressOf DoAccept, server)                         '// start accept cycle again
             Catch ex As Exception
                 EventArrayAdd("3|evt|TCP Connect - Receive (internal unexpected error): " + ex.Message + "|evt|1", "err")
