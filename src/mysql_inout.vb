@@ -109,9 +109,9 @@ Public Class mysql_inout
                         'Do nothing and do not add a line break
                     ElseIf i = intFieldCount - 1 Then
                         'Add the last field
-                        strBuiltString = strBuiltString & myRReader.GetString(i)
+                        strBuiltString = strBuiltString & If(myRReader.IsDBNull(i), "", myRReader.GetString(i))
                     Else
-                        strBuiltString = strBuiltString & myRReader.GetString(i) & ": "
+                        strBuiltString = strBuiltString & If(myRReader.IsDBNull(i), "", myRReader.GetString(i)) & ": "
                     End If
 
                 Next
@@ -167,9 +167,9 @@ Public Class mysql_inout
                         'Do nothing and do not add a line break
                     ElseIf i = intFieldCount - 1 Then
                         'Add the last field
-                        strBuiltString = strBuiltString & myRReader.GetString(i)
+                        strBuiltString = strBuiltString & If(myRReader.IsDBNull(i), "", myRReader.GetString(i))
                     Else
-                        strBuiltString = strBuiltString & myRReader.GetString(i) & ": "
+                        strBuiltString = strBuiltString & If(myRReader.IsDBNull(i), "", myRReader.GetString(i)) & ": "
                     End If
 
                 Next
