@@ -37,7 +37,9 @@ Public Class pixelrangepage
         Using gr As Graphics = Graphics.FromImage(bmp)
             gr.CopyFromScreen(PntLoc, New Point(0, 0), New Size(intWidth, intHeight))
         End Using
+        Dim oldImage As Image = picRange.Image
         picRange.Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 #End Region
 
