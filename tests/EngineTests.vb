@@ -76,20 +76,30 @@ Public Class EngineTests
                         "IF | DECIMAL VARIABLE | %DECIMAL1% | = | 4.5 | " & Out("decimal"),
                         "IF | BOOLEAN VARIABLE | %BOOLEAN1% | IS TRUE | " & Out("boolean"),
                         "IF | BOOLEAN VARIABLE | %BOOLEAN1% | IS FALSE | " & Out("wrong boolean"),
-                        "RUN ACTION | DEFINE INTEGER VARIABLE | %INTEGER2%::abc")
+                        "RUN ACTION | DEFINE INTEGER VARIABLE | %INTEGER2%::abc",
+                        "RUN ACTION | DEFINE DECIMAL VARIABLE | %DECIMAL1%::MAX1",
+                        "RUN ACTION | DEFINE DECIMAL VARIABLE | %DECIMAL2%::2.5",
+                        "IF | DECIMAL VARIABLE | %DECIMAL2% | = | %DECIMAL2% | " & Out("max %DECIMAL1%"),
+                        "RUN ACTION | DEFINE INTEGER VARIABLE | %INTEGER3%::-3",
+                        "IF | INTEGER VARIABLE | %INTEGER3% | IS ODD | 0 | " & Out("odd"),
+                        "RUN ACTION | DEFINE STRING VARIABLE | %STRING3%::a.b-c",
+                        "IF | STRING VARIABLE | %STRING3%.replace('.', '-') | IS | a-b-c | " & Out("replace"),
+                        "IF | STRING VARIABLE | %STRING3%.Split('-', 1) | IS | c | " & Out("split"))
         Try
-            Assert.Equal("Hello 12 4.5 True my Hello %NOSUCH%,string,integer,decimal,boolean", Written())
+            Assert.Equal("Hello 12 4.5 True my Hello %NOSUCH%,string,integer,decimal,boolean,max 4.5,odd,replace,split", Written())
             Assert.Equal("my Hello", frmMain.Condition_ConvertVariables("%myname%", ""))
             ' a non-numeric integer value is an error of its line only
             Assert.Equal(1, errs.Count)
             Assert.Contains("Line 16", errs(0))
         Finally
             frmMain.ClearAllArrays("customvariables")
-            For Each strV As String In {"%STRING1%", "%BOOLEAN1%"}
+            For Each strV As String In {"%STRING1%", "%STRING3%", "%BOOLEAN1%"}
                 frmMain.Condition_RUN_DeclareVariables(strV, "", "string")
             Next
             frmMain.Condition_RUN_DeclareVariables("%INTEGER1%", "0", "")
             frmMain.Condition_RUN_DeclareVariables("%DECIMAL1%", "0", "")
+            frmMain.Condition_RUN_DeclareVariables("%DECIMAL2%", "0", "")
+            frmMain.Condition_RUN_DeclareVariables("%INTEGER3%", "0", "")
         End Try
     End Sub
 
@@ -200,9 +210,10 @@ Public Class EngineTests
                         "IF | MOUSE POSITION EQUALS | {X=620,Y=640} | IS | " & Out("equals"),
                         "IF | MOUSE POSITION EQUALS | {X=621,Y=640} | IS | " & Out("wrong equals"),
                         "IF | MOUSE POSITION NEAR | {X=630,Y=650} | IS | " & Out("near"),
-                        "IF | MOUSE POSITION NEAR | {X=800,Y=800} | IS | " & Out("wrong near"))
+                        "IF | MOUSE POSITION NEAR | {X=800,Y=800} | IS | " & Out("wrong near"),
+                        "IF NOT | MOUSE POSITION EQUALS | {X=600,Y=700} | GREATER THAN | " & Out("not greater"))
         Assert.Empty(errs)
-        Assert.Equal("equals,near", Written())
+        Assert.Equal("equals,near,not greater", Written())
     End Sub
 
     <Fact>
@@ -320,8 +331,11 @@ Public Class EngineTests
                             "RUN ACTION | MYSQL | EXECUTE::" & strConn & "INSERT INTO " & strTable & " VALUES ('from macro')",
                             "RUN ACTION | MYSQL | QUERY::" & strConn & "SELECT v FROM " & strTable & "::TO STRING %STRING2%",
                             "RUN ACTION | " & Out("%STRING2%"),
-                            "RUN ACTION | MYSQL | QUERY::127.0.0.1::mmm_test::mmm::wrong::SELECT 1")
+                            "RUN ACTION | MYSQL | QUERY::127.0.0.1::mmm_test::mmm::wrong::SELECT 1",
+                            "RUN ACTION | MYSQL | QUERY::" & strConn & "SELECT NULL, v FROM " & strTable & "::TO STRING %STRING2%",
+                            "RUN ACTION | " & Out("null %STRING2%"))
             Assert.Contains("from macro", Written())
+            Assert.Contains("null : from macro", Written())
             Assert.Equal(1, errs.Count)
             Assert.Contains("Line 6", errs(0))
         Finally

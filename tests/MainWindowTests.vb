@@ -169,9 +169,11 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub RelistNumbersLinesInOrderAndKeepsRemarksAndIndents()
-        Using m As Main = NewMain({"7 | 1 | 1 | 0 | Left Click", "* | remark", "   3 | RUN ACTION | PAUSE", "9 | IF | END IF"})
+        ' A line without the delimiter is kept as written; its warning box is closed.
+        Using m As Main = NewMain({"7 | 1 | 1 | 0 | Left Click", "* | remark", "   3 | RUN ACTION | PAUSE", "9 | IF | END IF", "nodelimiter"}),
+              tmr = OnShown(Of Form)(Sub(f) If f.Text = "An error occured" Then f.Close())
             m.ReNumber()
-            Assert.Equal({"1 | 1 | 1 | 0 | Left Click", "* | remark", "   2 | RUN ACTION | PAUSE", "3 | IF | END IF"}, Lst(m).Items.Cast(Of String).ToArray)
+            Assert.Equal({"1 | 1 | 1 | 0 | Left Click", "* | remark", "   2 | RUN ACTION | PAUSE", "3 | IF | END IF", "nodelimiter"}, Lst(m).Items.Cast(Of String).ToArray)
         End Using
     End Sub
 

@@ -153,17 +153,19 @@ Public Class SettingsTests
             G("fntFont") = New Font(FontFamily.GenericSansSerif, 10)
             G("boolHideBottomPanel") = True : G("boolSaveSizeonExit") = True
             G("keyHotKey_Play") = Keys.F2 : G("strLocalPort") = "41555" : G("intstrEvent_macro") = 777
+            G("clrForeColor") = Color.FromArgb(1, 2, 3)
             Assert.True(M("Save_INI"))
             Assert.Contains("HideBottomPanel=True", File.ReadAllText(strIni))
 
             G("boolHideBottomPanel") = False : G("boolSaveSizeonExit") = False
-            G("keyHotKey_Play") = Keys.None : G("strLocalPort") = ""
+            G("keyHotKey_Play") = Keys.None : G("strLocalPort") = "" : G("clrForeColor") = Color.Red
             Assert.True(M("Read_INI"))
             M("LoadActiveSettingResults")
             Assert.True(G("boolHideBottomPanel"))
             Assert.True(G("boolSaveSizeonExit"))
             Assert.Equal(Keys.F2, G("keyHotKey_Play"))
             Assert.Equal("41555", G("strLocalPort"))
+            Assert.Equal(Color.FromArgb(1, 2, 3).ToArgb, CType(G("clrForeColor"), Color).ToArgb)
             Dim s As Form = DefaultForm("Settings")
             Assert.True(CType(F(s, "chkHideBottomPanel"), CheckBox).Checked)
             Assert.Equal("F2", CType(F(s, "lblPlayMacro_Keys"), Control).Text)
