@@ -318,7 +318,7 @@ Partial Public Class Main
                             boolRunErrors = True
                         End Try
                     ElseIf strValue.ToUpper.StartsWith("LOGGER") Then
-                        'insert a log event from a macro, fix for issue 243
+                        'insert a log event from a macro
                         Dim strSplit() As String = Split(strValue.ToUpper, "::")
                         Dim strLogInfoType As String = "info"
                         Dim strLogType As Integer = 1

@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' The core (issue 3): the event log, settings persistence, key conversion, the value entry dialog
+''' The core: the event log, settings persistence, key conversion, the value entry dialog
 ''' and the remote listener, each through the program's own routines. Module1's globals are put
 ''' back after every test.
 ''' </summary>

@@ -8,7 +8,7 @@ Imports System.Threading
 Imports netDumbster.smtp
 
 ''' <summary>
-''' The macro engine (issue 4): each test writes macro lines to a .mmmacro file, loads it with
+''' The macro engine: each test writes macro lines to a .mmmacro file, loads it with
 ''' Main.LoadMacroFile and plays it with Main.DoPlay, so every line goes through the playback loop
 ''' (BWRun), PlayLine, RunConditionAction and Condition_ACTION_Run. Conditions write a marker line
 ''' through OUTPUT TO FILE when they hold; the test reads that file back.

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' The settings window (issue 7): options applied to the main window and kept over a restart,
+''' The settings window: options applied to the main window and kept over a restart,
 ''' defaults, the INI file, the macro editor, find/replace, the macro queue file and the hotkey
 ''' boxes. Module1 and the forms' controls are Friend in the program, so they are reached by name;
 ''' Module1's globals are put back after every test.
