@@ -468,9 +468,9 @@ Partial Public Class Main
             Else
                 ' Every other command runs on a new thread, so True is returned before the command
                 ' completes and its failures are not reflected here.
-                Dim thrToolTip As New Thread(AddressOf Condition_Run_Remote_do)
-                thrToolTip.SetApartmentState(ApartmentState.MTA)
-                thrToolTip.Start("connect " + strValue)
+                Dim thrRemoteCommand As New Thread(AddressOf Condition_Run_Remote_do)
+                thrRemoteCommand.SetApartmentState(ApartmentState.MTA)
+                thrRemoteCommand.Start("connect " + strValue)
             End If
         Catch
             Return False

@@ -12,7 +12,8 @@ Imports System.IO.Compression
 Partial Public Class Main
     Inherits Form
 
-    Public Const VK_RETURN = &HD
+    ' Position in a command just after "connect send", where its target and message begin.
+    Public Const POS_AFTER_CONNECT_SEND = 13
 
     Public Function Condition_Run_Remote_do(strCommand As String) As Boolean
         Try
@@ -132,7 +133,7 @@ Partial Public Class Main
                             Dim intPos As Integer = strAction.Length
                             Dim intPos2 As Integer = 2
 
-                            Dim strSendMessage As String = Mid(strCommand, VK_RETURN + intPos + intPos2)
+                            Dim strSendMessage As String = Mid(strCommand, POS_AFTER_CONNECT_SEND + intPos + intPos2)
                             'We have a message to send along with an IP and Port
                             If strSendMessage.Trim.ToUpper = "CONNECTIONCHECK" Then
                                 ' The compare ignores case and surrounding spaces, and the local
@@ -170,7 +171,7 @@ Partial Public Class Main
                                 EventArrayAdd("2|evt|Macro action - Remote send: Sending as a string to '" & strRemoteIP & "'|evt|2", "warning")
                                 ' The whole text from character 13 is sent, including the token
                                 ' that looked like host:port.
-                                Dim strWork As String = Mid(strCommand, VK_RETURN)
+                                Dim strWork As String = Mid(strCommand, POS_AFTER_CONNECT_SEND)
 
                                 ' A stored host name is resolved on every send, and the stored
                                 ' value itself is not replaced.
@@ -198,16 +199,16 @@ Partial Public Class Main
                     If strAction.Trim.ToUpper = "CONNECTIONCHECK" Then
                         ' CONNECTIONCHECK and EVENTVIEWER without host:port go to strRemoteIP
                         ' without resolving it first.
-                        Dim strWork As String = Mid(strCommand, VK_RETURN)
+                        Dim strWork As String = Mid(strCommand, POS_AFTER_CONNECT_SEND)
                         strWork = strWork & "::" & strLocalPort
                         sendTCPData(strWork, strRemoteIP, CInt(strRemotePort))
                     ElseIf strAction.Trim.ToUpper = "EVENTVIEWER" Then
-                        Dim strWork As String = Mid(strCommand, VK_RETURN)
+                        Dim strWork As String = Mid(strCommand, POS_AFTER_CONNECT_SEND)
                         strWork = strWork & "::" & strLocalPort
                         sendTCPData(strWork, strRemoteIP, CInt(strRemotePort))
                     Else
                         'if the user doesn't specify either the port or the IP and port, then we assume to use the remote IP address that's currently set
-                        Dim strWork As String = Mid(strCommand, VK_RETURN)
+                        Dim strWork As String = Mid(strCommand, POS_AFTER_CONNECT_SEND)
 
                         If IPAddress.TryParse(strRemoteIP, Nothing) = False Then
                             'Received is not an IP.  It must be a DNS so we need to try to resolve it.

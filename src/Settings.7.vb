@@ -122,18 +122,18 @@ Partial Public Class Settings
                     ' The chosen path is stored in HKCU before the elevated copy starts, so it is
                     ' already in place when that process runs.
                     My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Cybetor\MiniMouseMacroPro\", "Startup Path", strStartupPath)
-                    Dim Process As New Process
-                    Process.StartInfo.FileName = System.Reflection.Assembly.GetExecutingAssembly().Location
+                    Dim procElevated As New Process
+                    procElevated.StartInfo.FileName = System.Reflection.Assembly.GetExecutingAssembly().Location
                     ' The "runas" verb only takes effect through the shell, so UseShellExecute
                     ' must stay True. Declining the UAC prompt makes Process.Start throw a
                     ' Win32Exception, which lands in the general Catch and turns the option off.
-                    Process.StartInfo.UseShellExecute = True
-                    Process.StartInfo.Verb = "runas"
-                    Process.StartInfo.Arguments = "/registry"
+                    procElevated.StartInfo.UseShellExecute = True
+                    procElevated.StartInfo.Verb = "runas"
+                    procElevated.StartInfo.Arguments = "/registry"
                     ' Returns without waiting for the elevated copy. No success message is shown
                     ' on this branch, and boolmmmfileassociation is not changed here.
-                    Process.Start()
-                    Process.Dispose()
+                    procElevated.Start()
+                    procElevated.Dispose()
 
                 Else
                     ' Before version 6, or off Windows, there is no UAC, so the registry is written directly from
