@@ -1,7 +1,7 @@
 ' Stand-in for two members of the Visual Basic run-time's My.Computer.FileSystem that fail under
 ' Mono: DeleteFile(file, UIOption, RecycleOption) and CopyFile(source, destination, UIOption)
 ' throw DirectoryNotFoundException "Could not find directory '<file>'" there (mono-basic),
-' which breaks the DELETE FILE, FILE DELETE and FILE COPY ... UI actions (Main.4.vb). It is
+' which breaks the DELETE FILE, FILE DELETE and FILE COPY ... UI actions (Main.Actions.vb). It is
 ' compiled into the program. My.Computer.FileSystem then returns MyFileSystem, which has every
 ' member of the run-time's FileIO.FileSystem (the same Shared members the usual proxy forwards
 ' to) and replaces just those two where the platform is not Windows: there is no recycle bin or

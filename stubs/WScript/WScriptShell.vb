@@ -1,6 +1,6 @@
 ' Stand-in for the Windows Script Host's WScript.Shell COM object, which does not exist here.
 ' It is compiled into the program (MiniMouseMacro.vbproj), and CreateObject("WScript.Shell")
-' finds it by its ProgId. Only Popup is given: MESSAGE PROMPT with a timeout (Main.4.vb) calls it.
+' finds it by its ProgId. Only Popup is given: MESSAGE PROMPT with a timeout (Main.Actions.vb) calls it.
 Imports System.Runtime.InteropServices
 
 <ProgId("WScript.Shell")>

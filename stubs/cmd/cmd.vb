@@ -1,4 +1,4 @@
-' Stand-in for Windows' cmd.exe, used by the RUN VIA CMD /C and /K actions (Main.4.vb), which
+' Stand-in for Windows' cmd.exe, used by the RUN VIA CMD /C and /K actions (Main.Actions.vb), which
 ' start "cmd.exe" with "/C command" or "/K command". It runs the command after /C or /K through
 ' /bin/sh -c. Standard input, output and error are passed through (the child shares them), and
 ' the command's exit code becomes this program's exit code. There is no console window to keep

@@ -99,7 +99,7 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Pauses or resumes playback, the same way as the PAUSE action (Main.4.vb).
+    ''' Pauses or resumes playback, the same way as the PAUSE action (Main.Actions.vb).
     ''' </summary>
     Public Sub DoPause()
         If Not BWRun.IsBusy Then Exit Sub
@@ -346,7 +346,7 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' The line delay scaled by the playback speed level intPlaybackSpeed (Main.14.vb): n > 0
+    ''' The line delay scaled by the playback speed level intPlaybackSpeed (Main.StartAndHelpers.vb): n > 0
     ''' divides by n + 1, n < 0 multiplies by 1 - n.
     ''' </summary>
     Private Function PlaybackDelay(intMs As Integer) As Integer
@@ -725,7 +725,7 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Runs the job of a hotkey id (Settings.9.vb:422-427; quick launch rows are 999 + slot).
+    ''' Runs the job of a hotkey id (Settings.Hotkeys.vb:422-427; quick launch rows are 999 + slot).
     ''' </summary>
     Public Sub DoHotkey(intId As Integer)
         EventArrayAdd("1|evt|Hotkey " & intId & " pressed|evt|2", "info")
@@ -748,7 +748,7 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Sets the playback speed level (Main.14.vb, intPlaybackSpeed): 0 reset, 1..3 faster x2..x4,
+    ''' Sets the playback speed level (Main.StartAndHelpers.vb, intPlaybackSpeed): 0 reset, 1..3 faster x2..x4,
     ''' -1..-3 slower x2..x4; the custom items and DEBUG PLAYBACK SPEED may go further.
     ''' </summary>
     Public Sub SetPlaybackLevel(intLevel As Integer)

@@ -42,7 +42,7 @@ Partial Public Class Main
         If strValue Is Nothing OrElse strValue.IndexOf("%"c) = -1 Then Return strValue
         If strObject IsNot Nothing AndAlso strObject <> "" Then
             ' DEFINE BOOLEAN VARIABLE and INPUT BOX read the variable name from their value
-            ' (Main.4.vb:1758 converts the value part itself, :2170 tests the name for INTEGER).
+            ' (Main.Actions.vb:1758 converts the value part itself, :2170 tests the name for INTEGER).
             If Condition_CheckWholeVariableResultsForVars(strObject) Or strObject.ToUpper.Contains("BOOLEAN VARIABLE") Or strObject.ToUpper = "INPUT BOX" Then
                 Return strValue
             End If

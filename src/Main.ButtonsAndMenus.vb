@@ -91,7 +91,7 @@ Partial Public Class Main
         lblLoop.Cursor = Cursors.Default
     End Sub
 
-    ' Playback speed menus (levels as in Main.14.vb: Faster x2 = 1 … Slower x4 = -3).
+    ' Playback speed menus (levels as in Main.StartAndHelpers.vb: Faster x2 = 1 … Slower x4 = -3).
     Private Sub fffToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles fffToolStripMenuItem.Click, fffToolStripMenuItem3.Click
         SetPlaybackLevel(3)
     End Sub
@@ -140,7 +140,7 @@ Partial Public Class Main
 #Region "Screens"
 
     ''' <summary>
-    ''' Opens the Settings window on the tab named by key (Settings.3.vb reads strSelectedTabStartup).
+    ''' Opens the Settings window on the tab named by key (Settings.LoadAndTexts.vb reads strSelectedTabStartup).
     ''' </summary>
     Public Sub OpenSettingsTab(strKey As String)
         strSelectedTabStartup = strKey

@@ -44,7 +44,7 @@ Partial Public Class Settings
     End Sub
 
     ''' <summary>
-    ''' The free edition forces these options off at load (Module1.5.vb), so checking one there
+    ''' The free edition forces these options off at load (Module1.ActiveSettings.vb), so checking one there
     ''' shows the Pro message, as radOptionDelComma does, and unchecks the box again.
     ''' </summary>
     Private Function FreeVersionOption(chk As CheckBox) As Boolean
