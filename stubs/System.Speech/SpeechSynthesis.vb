@@ -1,5 +1,6 @@
 ' Stand-in for System.Speech (Windows only, not in Mono). It holds only the members that
-' Main.Condition_RUN_TexttoSpeech (Main.SpeechFilesAndPixelRange.vb) calls, and speaks through the espeak-ng command.
+' Main.Condition_RUN_TexttoSpeech (Main.SpeechFilesAndPixelRange.vb) calls, and speaks through
+' the espeak-ng command.
 Imports System.Diagnostics
 
 Namespace System.Speech.Synthesis
