@@ -129,12 +129,10 @@ Partial Public Class EditAddConditional
 
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
 
-        ' Close is called on both paths. Only a successful doOk sets OK, so the combination
-        ' warnings in FormClosing apply to that path alone.
+        ' Only a successful doOk sets OK and closes, so the combination warnings in FormClosing
+        ' apply to that path alone. A refused statement keeps the editor open for correction.
         If doOk() Then
             DialogResult = DialogResult.OK
-            Close()
-        Else
             Close()
         End If
 

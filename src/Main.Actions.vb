@@ -1016,7 +1016,7 @@ Partial Public Class Main
                         If strSplit.Count > 1 Then
                             strSource = strSplit(0).Trim
 
-                            For Each strSubValue As String In strSplit
+                            For Each strSubValue As String In strSplit.Skip(1)
                                 Dim strSubValueUpper As String = strSubValue.ToUpper
                                 Select Case strSubValueUpper
                                     Case "MD5"
@@ -1354,7 +1354,7 @@ Partial Public Class Main
 
                         If strValue.ToUpper.Contains("::") Then
 
-                            strSplit = strValue.Split(":"c)
+                            strSplit = Split(strValue, "::")
 
                             For Each strElement In strSplit
                                 If strElement.ToUpper = "OUTPUT" Then
@@ -1388,8 +1388,11 @@ Partial Public Class Main
 
                             startInfo.UseShellExecute = False
                             startInfo.RedirectStandardOutput = True
+                            startInfo.RedirectStandardError = boolPassToStdErr
                             cmd.StartInfo = startInfo
                             cmd.Start()
+                            ' Standard error is read alongside, so neither pipe fills while the other is read.
+                            Dim tskStdErr = If(boolPassToStdErr, cmd.StandardError.ReadToEndAsync(), Nothing)
 
                             Using srOutput As StreamReader = cmd.StandardOutput
                                 strStdOut = srOutput.ReadToEnd
@@ -1405,8 +1408,8 @@ Partial Public Class Main
                             End If
 
                             If boolPassToStdErr = True Then
-                                If Condition_RUN_DeclareVariables("STDERR", strStdOut, "string") = True Then
-                                    EventArrayAdd("42|evt|Macro action - Variable (STDERR = " & strStdOut & ")|evt|2", "macro")
+                                If Condition_RUN_DeclareVariables("STDERR", tskStdErr.Result, "string") = True Then
+                                    EventArrayAdd("42|evt|Macro action - Variable (STDERR = " & tskStdErr.Result & ")|evt|2", "macro")
                                 Else
                                     strErrorBack = " - Condition Define String Variable: Could not define the variable.  The variable 'STDERR' is not a valid variable"
                                     boolRunErrors = True
@@ -1718,7 +1721,7 @@ Partial Public Class Main
                     Dim intY As Integer = System.Windows.Forms.Cursor.Position.Y
 
                     System.Windows.Forms.Cursor.Position = New Point(intX, intY)
-                    System.Windows.Forms.Cursor.Clip = New System.Drawing.Rectangle(Location, Size)
+                    System.Windows.Forms.Cursor.Clip = System.Drawing.Rectangle.Empty
 
                 Case "DEFINE PIXEL RANGE VARIABLE"
                     EventArrayAdd("42|evt|Macro action - DEFINE PIXEL RANGE VARIABLE: (" & strValue & ")|evt|2", "macro")

@@ -2151,16 +2151,16 @@ Partial Public Class Main
                     If boolConditionIF = True Then  'if My screen pos = captured data and my screen is > or < +x or -x from captured data
                         If boolOperation_Is = True Then
                             ' On each axis the recorded value must lie within the hit area on
-                            ' either side of the live one, using strict < and >. With live X 500
-                            ' and hitareax 50, a recorded X from 450 to 499 or from 501 to 550
-                            ' passes. Both axes must pass.
-                            If ((datax < mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay < mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
+                            ' either side of the live one or equal to it. With live X 500 and
+                            ' hitareax 50, a recorded X from 450 to 550 passes. Both axes must
+                            ' pass.
+                            If ((datax <= mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay <= mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS near HIT|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_IsNot = True Then
-                            If ((datax < mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay < mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
+                            If ((datax <= mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay <= mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
                             Else
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS NOT near HIT|evt|2", "macro")
                                 boolConditionTrue = True
@@ -2169,14 +2169,14 @@ Partial Public Class Main
                     End If
                     If boolConditionIFNot = True Then
                         If boolOperation_Is = True Then
-                            If ((datax < mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay < mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
+                            If ((datax <= mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay <= mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
                             Else
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS NOT near HIT|evt|2", "macro")
                                 boolConditionTrue = True
                             End If
                         End If
                         If boolOperation_IsNot = True Then
-                            If ((datax < mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay < mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
+                            If ((datax <= mousex AndAlso Not datax < mousex - hitareax) Or (datax > mousex AndAlso Not datax > mousex + hitareax)) AndAlso ((datay <= mousey AndAlso Not datay < mousey - hitareay) Or (datay > mousey AndAlso Not datay > mousey + hitareay)) Then
                                 EventArrayAdd("43|evt|Macro condition - Mouse POS near HIT|evt|2", "macro")
                                 boolConditionTrue = True
                             End If

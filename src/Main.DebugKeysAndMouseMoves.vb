@@ -32,6 +32,7 @@ Partial Public Class Main
     Private boolDebugPlayback As Boolean
     Private boolDebugClickLOFF As Boolean
     Private boolDebugClickROFF As Boolean
+    Private boolDebugClickMOFF As Boolean
     Private boolDebugKeypressOFF As Boolean
     Private boolDebugActionOFF As Boolean
     Private boolDebugIf As Boolean
@@ -139,10 +140,10 @@ Partial Public Class Main
                     boolDebugClickROFF = True
                     EventArrayAdd("1|evt|Settings - Right click off|evt|1", "info")
                 Case "PLAYBACK MIDDLE CLICK ON"
-                    boolDebugClickROFF = False
+                    boolDebugClickMOFF = False
                     EventArrayAdd("1|evt|Settings - Middle click on|evt|1", "info")
                 Case "PLAYBACK MIDDLE CLICK OFF"
-                    boolDebugClickROFF = True
+                    boolDebugClickMOFF = True
                     EventArrayAdd("1|evt|Settings - Middle click off|evt|1", "info")
                 Case "PLAYBACK KEYPRESS ON"
                     boolDebugKeypressOFF = False

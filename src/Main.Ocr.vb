@@ -92,12 +92,13 @@ Partial Public Class Main
                             ' because only the test is lowercased.
                             strFullPathToImage = itm.Trim.Remove(0, 11)
                             blnFromImage = True
-                        ElseIf itm.ToLower.Trim.StartsWith("from folder ") Then
+                        ElseIf itm.ToLower.Trim.StartsWith("from folder ") And Not itm.ToLower.Trim.StartsWith("from folder recursive ") Then
                             ' 12 is the length of "from folder ".
                             strFullPathToFolder = itm.Trim.Remove(0, 12)
                             blnFromFolder = True
                         ElseIf itm.ToLower.Trim.StartsWith("from folder recursive ") Then
                             blnFromFolderRecursive = True
+                            blnFromFolder = True
                             strFullPathToFolder = itm.Trim.Remove(0, 22)
                         ElseIf itm.ToLower.Trim.StartsWith("from variable ") Then
                             strFullPathToVariable = itm.Trim.Remove(0, 14)
@@ -354,7 +355,7 @@ Partial Public Class Main
             If blnFromFolder = True Then 'check if file exists first
 
                 'Process each file
-                For Each foundFile As String In My.Computer.FileSystem.GetFiles(strFullPathToFolder)
+                For Each foundFile As String In My.Computer.FileSystem.GetFiles(strFullPathToFolder, If(blnFromFolderRecursive, FileIO.SearchOption.SearchAllSubDirectories, FileIO.SearchOption.SearchTopLevelOnly))
                     'Run through OCR for each file
                     Try
                         If blnverbose = True Then
@@ -376,6 +377,7 @@ Partial Public Class Main
                     Catch ex As Exception
                         EventArrayAdd("2|evt|OCR - Image '" & foundFile & "' failed OCR engine processing.  Check the file format.  Check file readable" & "|evt|2", "warning")
                         strErrorBack = " - One or more files failed OCR engine processing"
+                        boolRunErrors = True
                         'If not successful // unsuccessful condition run do not post error to log or error pop-up
                         If operation.ToUpper.Trim <> "SUCCESSFUL" And operation.ToUpper.Trim <> "UNSUCCESSFUL" Then
                             'Error code already recorded above - return
@@ -428,9 +430,9 @@ Partial Public Class Main
                 End If
             End If
 
-            ' Empty output returns here, before any IF operation is evaluated. The result is True
-            ' unless "throw error" was given, so operations such as IS FALSE, UNSUCCESSFUL or
-            ' CHANGES are never reached on empty text.
+            ' Empty output returns here, before the other IF operations are evaluated. The result is
+            ' False with "throw error"; else IS TRUE and TRUE do not hold, SUCCESSFUL and
+            ' UNSUCCESSFUL read boolRunErrors as below, and everything else gives True.
             If strOCROutput = "" Then
                 EventArrayAdd(42 & "|evt|" & "OCR - No text or characters where found from the input" & "|evt|2", "macro")
                 If blnThrowError Then
@@ -442,6 +444,11 @@ Partial Public Class Main
                     boolRunErrors = True
                     Return False
                 Else
+                    Select Case If(fromIF, operation.ToUpper.Trim, "")
+                        Case "IS TRUE", "TRUE" : Return False
+                        Case "SUCCESSFUL" : Return Not boolRunErrors
+                        Case "UNSUCCESSFUL" : Return boolRunErrors
+                    End Select
                     Return True
                 End If
             Else ' ocr output
@@ -813,6 +820,7 @@ Partial Public Class Main
                                     End Using
 
                                     strOCROutput = Condition_Run_OCR_Engine(strLanguage, blnAtPosition, bmp4, strImageToProcess, blnverbose, blnveryverbose, True)
+                                    bmp4.Dispose()
                                     'trim/nocase the second output (same)
 
                                     'Newline removal
@@ -826,10 +834,8 @@ Partial Public Class Main
                                     If strOCROutput.EndsWith(vbLf) = False Then
                                         strOCROutput &= vbLf
                                     End If
-                                    ' Each reading is compared with the first reading, not the
-                                    ' previous one. Text that changes from A to B and stays B
-                                    ' counts one more change on every poll until the amount is
-                                    ' reached.
+                                    ' Each reading is compared with the last counted one, so
+                                    ' text that changes from A to B and stays B counts once.
                                     If strOCROutput <> strFirstOutput Then
                                         'changes not nullerized
                                         If intChangeTimes <> 1 Then
@@ -838,6 +844,7 @@ Partial Public Class Main
                                             TimeElapsed = TimeNow2.Subtract(TimeNow)
                                             tempTimeElapsed = CInt(TimeElapsed.TotalSeconds.ToString("0"))
                                             EventArrayAdd(42 & "|evt|" & "OCR - Change " & intChangesCounted & " of " & intChangeTimes & " detected in '" & tempTimeElapsed & "'" & " seconds.  " & "Text: " & "'" & strFirstOutput & "'" & " changed to " & "'" & strOCROutput.Trim & " '" & "|evt|2", "macro")
+                                            strFirstOutput = strOCROutput
                                             If intChangeTimes = intChangesCounted Then
                                                 boolExitOCRChangesLoop = True
                                                 Return True

@@ -318,11 +318,11 @@ Partial Public Class Main
                 Case "RIGHT CLICK RELEASE", "RIGHT CLICK UP"
                     If Not boolDebugClickROFF Then PlaybackMouseEvent(MEF_RIGHTUP, 0, 0, 0, IntPtr.Zero)
                 Case "MIDDLE CLICK"
-                    If Not boolDebugClickROFF Then MiddleClick()
+                    If Not boolDebugClickMOFF Then MiddleClick()
                 Case "MIDDLE CLICK DOWN"
-                    If Not boolDebugClickROFF Then PlaybackMouseEvent(MEF_MIDDLEDOWN, 0, 0, 0, IntPtr.Zero)
+                    If Not boolDebugClickMOFF Then PlaybackMouseEvent(MEF_MIDDLEDOWN, 0, 0, 0, IntPtr.Zero)
                 Case "MIDDLE CLICK RELEASE", "MIDDLE CLICK UP"
-                    If Not boolDebugClickROFF Then PlaybackMouseEvent(MEF_MIDDLEUP, 0, 0, 0, IntPtr.Zero)
+                    If Not boolDebugClickMOFF Then PlaybackMouseEvent(MEF_MIDDLEUP, 0, 0, 0, IntPtr.Zero)
                 Case "MOUSE MOVEMENT"
                     ' the cursor was placed above
                 Case "MOUSE WHEEL SCROLL UP"

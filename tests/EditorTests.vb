@@ -295,6 +295,10 @@ Public Class EditorTests
                 Assert.False(CBool(Run(ed, "doOk")), "accepted: " & CType(Ctl(ed, "rtxtConditionalText"), Control).Text)
                 Assert.Equal({"Condition incomplete"}, a.Seen)
             End Using
+            Using Answer(AddressOf Dismiss)
+                Handler(ed, "OK_Button_Click")
+            End Using
+            Assert.True(ed.Visible, "the editor closed on a refused statement")
             Assert.Equal("", CStr(G("strEditAddEntry_edit")))
             ed.Close()
         Next

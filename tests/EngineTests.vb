@@ -166,11 +166,12 @@ Public Class EngineTests
                             "RUN ACTION | INPUT FROM FILE | %STRING4%::norefresh::" & strIn,
                             "RUN ACTION | FILE HASH | " & strIn & "::MD5::%h%",
                             "RUN ACTION | FILE HASH | " & strIn & "::SHA1::%h%",
+                            "RUN ACTION | FILE HASH | " & Path.GetDirectoryName(strIn) & "::MD5",
                             "RUN ACTION | DEFINE PIXEL RANGE VARIABLE | %IMG1%::From image " & Path.Combine(strData, "Img.png"),
                             "IF | FOLDER | " & strData & " | FILES CONTAINS STRING -R | needle | " & Out("found"),
-                            "RUN ACTION | " & Out("%STRING1% %STRING4% %h% %OLD%"))
+                            "RUN ACTION | " & Out("%STRING1% %STRING4% %h% %HASH% %OLD%"))
             Assert.Empty(errs)
-            Assert.Matches("^found,Color \[R=\d+, G=\d+, B=\d+\] needle [0-9A-F]{40} %OLD%$", Written())
+            Assert.Matches("^found,Color \[R=\d+, G=\d+, B=\d+\] needle [0-9A-F]{40} [0-9A-F]{32} %OLD%$", Written())
         Finally
             frmMain.ClearAllArrays("customvariables")
             frmMain.Condition_RUN_DeclareVariables("%STRING1%", "", "string")
@@ -210,10 +211,16 @@ Public Class EngineTests
                         "IF | MOUSE POSITION EQUALS | {X=620,Y=640} | IS | " & Out("equals"),
                         "IF | MOUSE POSITION EQUALS | {X=621,Y=640} | IS | " & Out("wrong equals"),
                         "IF | MOUSE POSITION NEAR | {X=630,Y=650} | IS | " & Out("near"),
+                        "IF | MOUSE POSITION NEAR | {X=620,Y=640} | IS | " & Out("near exact"),
                         "IF | MOUSE POSITION NEAR | {X=800,Y=800} | IS | " & Out("wrong near"),
-                        "IF NOT | MOUSE POSITION EQUALS | {X=600,Y=700} | GREATER THAN | " & Out("not greater"))
-        Assert.Empty(errs)
-        Assert.Equal("equals,near,not greater", Written())
+                        "IF NOT | MOUSE POSITION EQUALS | {X=600,Y=700} | GREATER THAN | " & Out("not greater"),
+                        "RUN ACTION | DEBUG | PLAYBACK MIDDLE CLICK OFF",
+                        "620 | 640 | 0 | MIDDLE CLICK",
+                        "620 | 640 | 0 | RIGHT CLICK")
+        ' Mono has no user32: only the right click, left on, is tried and fails.
+        Assert.Equal(1, errs.Count)
+        Assert.Contains("Line 11", errs(0))
+        Assert.Equal("equals,near,near exact,not greater", Written())
     End Sub
 
     <Fact>
@@ -357,11 +364,34 @@ Public Class EngineTests
             bmp.Save(strImage, Imaging.ImageFormat.Png)
         End Using
         Directory.CreateDirectory(Path.Combine(strDir, "Ocr"))
+        ' a picture one folder down for FROM FOLDER RECURSIVE, a blank picture, and a folder (its
+        ' name holds a dot, so the condition keeps its case) whose only file is no picture
+        Directory.CreateDirectory(Path.Combine(strDir, "Pics", "Sub"))
+        File.Copy(strImage, Path.Combine(strDir, "Pics", "Sub", "ocr.png"))
+        Using bmp As New Bitmap(300, 100)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+            End Using
+            bmp.Save(Path.Combine(strDir, "blank.png"), Imaging.ImageFormat.Png)
+        End Using
+        Directory.CreateDirectory(Path.Combine(strDir, "bad.dir"))
+        File.WriteAllText(Path.Combine(strDir, "bad.dir", "x.png"), "no picture")
         Dim strMacro As String = MacroFile({"RUN ACTION | DEFINE STRING VARIABLE | %STRING2%::OLD",
                                             "IF | OCR | FROM IMAGE " & strImage & "::LANG ENG::to string %STRING2% | TEXT CONTAINS | hello | " & Out("ocr"),
                                             "IF | OCR | FROM IMAGE " & strImage & "::LANG ENG | TEXT CONTAINS | goodbye | " & Out("wrong ocr"),
                                             "RUN ACTION | " & Out("%STRING2%"),
-                                            "RUN ACTION | OCR | FROM IMAGE " & strImage & "::TO FILE " & Path.Combine(strDir, "Ocr", "Ocr.txt")})
+                                            "RUN ACTION | OCR | FROM IMAGE " & strImage & "::TO FILE " & Path.Combine(strDir, "Ocr", "Ocr.txt"),
+                                            "RUN ACTION | OCR | FROM FOLDER RECURSIVE " & Path.Combine(strDir, "Pics") & "::to string %STRING3%",
+                                            "RUN ACTION | " & Out("recursive %STRING3%"),
+                                            "IF | OCR | FROM IMAGE " & Path.Combine(strDir, "blank.png") & "::LANG ENG | IS TRUE | " & Out("wrong blank"),
+                                            "IF | OCR | FROM FOLDER " & Path.Combine(strDir, "bad.dir") & "::LANG ENG | SUCCESSFUL | " & Out("wrong successful"),
+                                            "RUN ACTION | " & Out("changes"),
+                                            "IF | OCR | AT LOCATION 361 41 240 78::LANG ENG | CHANGES::2::4 | x | " & Out("wrong changes")})
+        ' text on screen for CHANGES, changed once after the first reading and then left
+        Dim frmText As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(360, 40), .Size = New Size(270, 110), .BackColor = Color.White}
+        Dim lblText As New Label With {.Text = "HELLO", .Dock = DockStyle.Fill, .ForeColor = Color.Black, .Font = New Font(FontFamily.GenericSansSerif, 36)}
+        frmText.Controls.Add(lblText)
+        frmText.Show()
         Dim strBase As String = AppDomain.CurrentDomain.BaseDirectory
         Dim strTess As String = Path.Combine(strBase, "tessdata")
         Dim boolMade As Boolean = Not Directory.Exists(strTess)
@@ -374,11 +404,20 @@ Public Class EngineTests
             psi.WorkingDirectory = strBase
             psi.UseShellExecute = False
             Using p As Process = Process.Start(psi)
-                Assert.True(p.WaitForExit(60000), "the program did not end")
+                Dim dtEnd As DateTime = Now.AddSeconds(60), dtChange As DateTime = DateTime.MaxValue
+                While Not p.WaitForExit(50) And Now < dtEnd
+                    Application.DoEvents()
+                    If dtChange = DateTime.MaxValue AndAlso Written().Contains("changes") Then dtChange = Now.AddSeconds(1.5)
+                    If Now > dtChange Then lblText.Text = "WORLD"
+                End While
+                Assert.True(p.HasExited, "the program did not end")
             End Using
             Assert.StartsWith("ocr,HELLO", Written())
+            Assert.Contains("recursive HELLO", Written())
+            Assert.DoesNotContain("wrong", Written())
             Assert.Contains("HELLO", File.ReadAllText(Path.Combine(strDir, "Ocr", "ocr.txt")))
         Finally
+            frmText.Dispose()
             If boolMade Then Directory.Delete(strTess, True)
         End Try
     End Sub
@@ -399,6 +438,25 @@ Public Class EngineTests
             Dim strSpoken As String = File.ReadAllText(strRecord)
             Assert.Contains("-v en+f3", strSpoken)
             Assert.Contains("hello from the macro", strSpoken)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", strPath)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RunViaCmdFillsStdoutAndStderr()
+        ' cmd.exe is found on PATH; a script of that name in front runs the command through /bin/sh.
+        Dim strBin As String = Path.Combine(strDir, "bin")
+        Directory.CreateDirectory(strBin)
+        File.WriteAllText(Path.Combine(strBin, "cmd.exe"), "#!/bin/sh" & vbLf & "shift" & vbLf & "exec /bin/sh -c ""$*""" & vbLf)
+        Process.Start("chmod", "755 " & Path.Combine(strBin, "cmd.exe")).WaitForExit()
+        Dim strPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", strBin & ":" & strPath)
+        Try
+            Dim errs = Play("RUN ACTION | RUN VIA CMD /C | printf C:/out; printf err >&2::OUTPUT::ERROR",
+                            "RUN ACTION | " & Out("[%STDOUT%] [%STDERR%]"))
+            Assert.Empty(errs)
+            Assert.Equal("[C:/out] [err]", Written())
         Finally
             Environment.SetEnvironmentVariable("PATH", strPath)
         End Try
