@@ -387,7 +387,8 @@ Public Class EngineTests
                                             "IF | OCR | FROM FOLDER " & Path.Combine(strDir, "bad.dir") & "::LANG ENG | SUCCESSFUL | " & Out("wrong successful"),
                                             "RUN ACTION | " & Out("changes"),
                                             "IF | OCR | AT LOCATION 361 41 240 78::LANG ENG | CHANGES::2::4 | x | " & Out("wrong changes")})
-        ' text on screen for CHANGES, changed once after the first reading and then left
+        ' text on screen for CHANGES (right of the main window, which opens at the top left of Xvfb's
+        ' 640x480 screen), changed once after the first reading and then left
         Dim frmText As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(360, 40), .Size = New Size(270, 110), .BackColor = Color.White}
         Dim lblText As New Label With {.Text = "HELLO", .Dock = DockStyle.Fill, .ForeColor = Color.Black, .Font = New Font(FontFamily.GenericSansSerif, 36)}
         frmText.Controls.Add(lblText)
