@@ -145,6 +145,9 @@ Partial Public Class Main
     Public Sub OpenSettingsTab(strKey As String)
         strSelectedTabStartup = strKey
         If Settings.Visible Then Settings.Close()
+        ' The handle is made before Show: Mono raises Load while it makes a shown window's handle, so
+        ' workers started by Load (the macro listing) would not see InvokeRequired and draw off-thread.
+        Dim hSettings As IntPtr = Settings.Handle
         Settings.Show()
         Settings.BringToFront()
     End Sub

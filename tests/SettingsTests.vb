@@ -186,9 +186,8 @@ Public Class SettingsTests
         Dim lst As ListBox = F(frmMain, "lstClick_Left")
         lst.Items.Clear()
         lst.Items.AddRange(New Object() {"1 | 10 | 20 | 50 | Left Click", "2 | 30 | 40 | 50 | Right Click"})
-        G("strSelectedTabStartup") = "macro"
+        Run(frmMain, "OpenSettingsTab", "macro")
         Dim s As Form = DefaultForm("Settings")
-        s.Show()
         Dim rtxt As RichTextBox = F(s, "rtxtOptionsMacro")
         Dim bw As ComponentModel.BackgroundWorker = F(s, "BWMacro")
         WaitFor(Function() Not bw.IsBusy AndAlso rtxt.Lines.Length = 2)
@@ -276,7 +275,8 @@ Public Class SettingsTests
         Run(frmMain, "BWArgs_RunWorkerCompleted", frmMain, args)
         Dim strWant As String = String.Concat(Enumerable.Repeat("A" & vbLf & "A" & vbLf & "C" & vbLf & "D" & vbLf & "E" & vbLf, 2))
         Dim strRead As Func(Of String) = Function() If(File.Exists(strOut), File.ReadAllText(strOut).Replace(vbCr, "").TrimStart(ChrW(&HFEFF)), "")
-        WaitFor(Function() strRead().Length >= strWant.Length And Not bw.IsBusy)
+        'read only between plays: the running macro cannot append to a file that is open for reading
+        WaitFor(Function() Not bw.IsBusy AndAlso strRead().Length >= strWant.Length)
         Assert.Equal(strWant, strRead())
         G("boolMacroQueue") = False
         My.Computer.Registry.CurrentUser.DeleteSubKeyTree(strRegKey, False)
